@@ -1,0 +1,50 @@
+Partial Class FormOperation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonEJFencrypt As System.Windows.Forms.Button
+    Friend WithEvents ButtonEJFPrint As System.Windows.Forms.Button
+    Friend WithEvents ButtonEJFpdf As System.Windows.Forms.Button
+    Friend WithEvents ButtonEJFexcel As System.Windows.Forms.Button
+    Friend WithEvents WebBrowserEJF As System.Windows.Forms.WebBrowser
+    Friend WithEvents ButtonEJFfilter As System.Windows.Forms.Button
+    Friend WithEvents TextBoxEJFlog As System.Windows.Forms.TextBox
+    Friend WithEvents Label44 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePickerEJFto As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label45 As System.Windows.Forms.Label
+    Friend WithEvents DateTimePickerEJFfrom As System.Windows.Forms.DateTimePicker
+    Friend WithEvents Label46 As System.Windows.Forms.Label
+    Friend WithEvents PanelJDM As System.Windows.Forms.Panel
+    Friend WithEvents TextBoxJDMtitle As System.Windows.Forms.TextBox
+    Friend WithEvents Label47 As System.Windows.Forms.Label
+    Friend WithEvents ButtonJDMaddfavourite As System.Windows.Forms.Button
+    Friend WithEvents ButtonJDMcopy As System.Windows.Forms.Button
+    Friend WithEvents TextBoxJDMtotal As System.Windows.Forms.TextBox
+    Friend WithEvents Label48 As System.Windows.Forms.Label
+    Friend WithEvents TabControl2 As System.Windows.Forms.TabControl
+    Friend WithEvents TabPage3 As System.Windows.Forms.TabPage
+    Friend WithEvents DataGridViewJDM As System.Windows.Forms.DataGridView
+    Friend WithEvents TabPage4 As System.Windows.Forms.TabPage
+    Friend WithEvents ComboBoxJDMFavourite As System.Windows.Forms.ComboBox
+    Friend WithEvents Label49 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxJDMarn As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxJDMrrn As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxJDMamount As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxJDMbn As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxJDMbc As System.Windows.Forms.TextBox
+    Friend WithEvents Label54 As System.Windows.Forms.Label
+    Friend WithEvents Label55 As System.Windows.Forms.Label
+    Friend WithEvents Label57 As System.Windows.Forms.Label
+    Friend WithEvents Label58 As System.Windows.Forms.Label
+    Friend WithEvents Label59 As System.Windows.Forms.Label
+    Friend WithEvents TextBoxJDMrecord As System.Windows.Forms.TextBox
+    Friend WithEvents ButtonJDMnext As System.Windows.Forms.Button
+    Friend WithEvents ButtonJDMprev As System.Windows.Forms.Button
+    Friend WithEvents DateTimePickerJDMvaluedate As System.Windows.Forms.DateTimePicker
+    Friend WithEvents TextBoxJDMaccountname As System.Windows.Forms.TextBox
+    Friend WithEvents TextBoxJDMdebitaccount As System.Windows.Forms.TextBox
+    Friend WithEvents Label60 As System.Windows.Forms.Label
+    Friend WithEvents Label61 As System.Windows.Forms.Label
+    Friend WithEvents Label62 As System.Windows.Forms.Label
+    Friend WithEvents LabelJDMamend As System.Windows.Forms.Label
+    Friend WithEvents LabelJDMmake As System.Windows.Forms.Label
+End Class

@@ -1,0 +1,56 @@
+Partial Class FormOperation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents ButtonJDMgenerate As Button
+    Friend WithEvents TabControlR As TabControl
+    Friend WithEvents TabPageRG As TabPage
+    Friend WithEvents TabPageRJ As TabPage
+    Friend WithEvents ButtonRJfilter As Button
+    Friend WithEvents Label69 As Label
+    Friend WithEvents TextBoxRJtitle As TextBox
+    Friend WithEvents DateTimePickerRJfrom As DateTimePicker
+    Friend WithEvents TextBoxRJOM As TextBox
+    Friend WithEvents Label70 As Label
+    Friend WithEvents Label71 As Label
+    Friend WithEvents DateTimePickerRJto As DateTimePicker
+    Friend WithEvents Label72 As Label
+    Friend WithEvents Panel3 As Panel
+    Friend WithEvents Panel2 As Panel
+    Friend WithEvents Label50 As Label
+    Friend WithEvents Label51 As Label
+    Friend WithEvents PanelMDPaymentMethod As Panel
+    Friend WithEvents Label52 As Label
+    Friend WithEvents LabelHome As Label
+    Friend WithEvents ButtonMDJompay As Button
+    Friend WithEvents ButtonMDGiro As Button
+    Friend WithEvents ButtonJFVPrint As Button
+    Friend WithEvents ButtonPFVPrint As Button
+    Friend WithEvents ButtonJDMRemove As Button
+    Friend WithEvents ButtonPDMRemove As Button
+    Friend WithEvents LabelCompany As Label
+    Friend WithEvents CheckBoxPDMSelectAll As CheckBox
+    Friend WithEvents CheckBoxJDMSelectAll As CheckBox
+    Friend WithEvents LabelTC As Label
+    Friend WithEvents PanelTC As Panel
+    Friend WithEvents WebBrowserTC As WebBrowser
+    Friend WithEvents ButtonTCJOMPAY As Button
+    Friend WithEvents ButtonTCGIRO As Button
+    Friend WithEvents ButtonTCMMPC As Button
+    Friend WithEvents jcheckbox As DataGridViewCheckBoxColumn
+    Friend WithEvents jno As DataGridViewTextBoxColumn
+    Friend WithEvents jfavourite As DataGridViewComboBoxColumn
+    Friend WithEvents jbc As DataGridViewTextBoxColumn
+    Friend WithEvents jbn As DataGridViewTextBoxColumn
+    Friend WithEvents jamount As DataGridViewTextBoxColumn
+    Friend WithEvents jrrn As DataGridViewTextBoxColumn
+    Friend WithEvents jarn As DataGridViewTextBoxColumn
+    Friend WithEvents TextBoxJDMrrp As TextBox
+    Friend WithEvents Label53 As Label
+    Friend WithEvents TextBoxJDMopd As TextBox
+    Friend WithEvents Label56 As Label
+    Friend WithEvents TextBoxPDMopd As TextBox
+    Friend WithEvents Label63 As Label
+    Friend WithEvents TextBoxPDMrrp As TextBox
+    Friend WithEvents Label64 As Label
+    Friend WithEvents checkbox As DataGridViewCheckBoxColumn
+End Class

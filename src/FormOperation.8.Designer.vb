@@ -1,0 +1,51 @@
+Partial Class FormOperation
+    Inherits System.Windows.Forms.Form
+
+    Friend WithEvents TextBoxPDMoic As TextBox
+    Friend WithEvents TextBoxPDMnic As TextBox
+    Friend WithEvents TextBoxPDMrr As TextBox
+    Friend WithEvents TextBoxPDMpd As TextBox
+    Friend WithEvents TextBoxPDMamount As TextBox
+    Friend WithEvents TextBoxPDMba As TextBox
+    Friend WithEvents TextBoxPDMbn As TextBox
+    Friend WithEvents ComboBoxPDMrbi As ComboBox
+    Friend WithEvents TextBoxPDMtotal As TextBox
+    Friend WithEvents Label12 As Label
+    Friend WithEvents SaveFileDialogMizuho As SaveFileDialog
+    Friend WithEvents ButtonPDMcopy As Button
+    Friend WithEvents LabelFO As Label
+    Friend WithEvents PanelFO As Panel
+    Friend WithEvents Label15 As Label
+    Friend WithEvents TextBox_giro As TextBox
+    Friend WithEvents RadioButtonFO_giro2 As RadioButton
+    Friend WithEvents RadioButtonFO_giro1 As RadioButton
+    Friend WithEvents Button_giro As Button
+    Friend WithEvents FolderBrowserDialogFO As FolderBrowserDialog
+    Friend WithEvents LabelMF As Label
+    Friend WithEvents PanelMF As Panel
+    Friend WithEvents ButtonMFPrint As Button
+    Friend WithEvents ButtonMFpdf As Button
+    Friend WithEvents ButtonMFexcel As Button
+    Friend WithEvents WebBrowserMF As WebBrowser
+    Friend WithEvents ButtonPDMaddfavourite As Button
+    Friend WithEvents TextBoxMFba As TextBox
+    Friend WithEvents Label30 As Label
+    Friend WithEvents ButtonMFfilter As Button
+    Friend WithEvents TextBoxMFbn As TextBox
+    Friend WithEvents Label29 As Label
+    Friend WithEvents Label32 As Label
+    Friend WithEvents TextBoxMFpd As TextBox
+    Friend WithEvents Label31 As Label
+    Friend WithEvents ComboBoxMFrbi As ComboBox
+    Friend WithEvents TextBoxPDMtitle As TextBox
+    Friend WithEvents Label33 As Label
+    Friend WithEvents TextBoxRtitle As TextBox
+    Friend WithEvents TextBoxRgiro As TextBox
+    Friend WithEvents Label35 As Label
+    Friend WithEvents Label34 As Label
+    Friend WithEvents PanelASUser As Panel
+    Friend WithEvents PanelASRole As Panel
+    Friend WithEvents TextBoxASUser_username As TextBox
+    Friend WithEvents Label36 As Label
+    Friend WithEvents TextBoxASUser_role As TextBox
+End Class
