@@ -442,7 +442,7 @@ Partial Public Class FormOperation
     ''' True when entryName, resolved against baseFolder, stays inside it. An empty baseFolder means
     ''' the current directory.
     ''' </summary>
-    Private Function IsInsideFolder(baseFolder As String, entryName As String) As Boolean
+    Friend Shared Function IsInsideFolder(baseFolder As String, entryName As String) As Boolean
         Dim basePath As String = System.IO.Path.GetFullPath(If(String.IsNullOrEmpty(baseFolder), ".", baseFolder))
         ' The trailing separator stops "C:\data" from matching "C:\data2\x".
         If Not basePath.EndsWith(System.IO.Path.DirectorySeparatorChar.ToString()) Then basePath &= System.IO.Path.DirectorySeparatorChar

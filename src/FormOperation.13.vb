@@ -107,7 +107,7 @@ Partial Public Class FormOperation
         logUAL()
     End Sub
 
-    Private Sub Button_mgeb_Click(sender As Object, e As EventArgs)
+    Private Sub Button_mgeb_Click(sender As Object, e As EventArgs) Handles Button_mgeb.Click
 
 
         Try
@@ -176,7 +176,7 @@ Partial Public Class FormOperation
         Button_jompay.Enabled = True
     End Sub
 
-    Private Sub RadioButtonFO_mgeb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonFO_mgeb1_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonFO_mgeb1.Click
         RadioButtonFO_mgeb2.Checked = False
         ' Mirrors the jompay option handlers, using the mgeb fields and controls.
         folderoptionmgeb_1 = "1"
@@ -185,7 +185,7 @@ Partial Public Class FormOperation
         Button_mgeb.Enabled = False
     End Sub
 
-    Private Sub RadioButtonFO_mgeb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs)
+    Private Sub RadioButtonFO_mgeb2_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles RadioButtonFO_mgeb2.Click
         RadioButtonFO_mgeb1.Checked = False
         folderoptionmgeb_1 = "2"
         FOsave_mgeb()

@@ -295,7 +295,7 @@ Partial Public Class FormOperation
                             ' end of a copied row are not pasted and the remaining values start at
                             ' the current column.
                             Dim rowText As String() = row.Trim().Split(ControlChars.Tab)
-                            For Each data In rowText
+                            For Each data As String In rowText
                                 ' Values past the last grid column are dropped.
                                 If cc >= DataGridViewMDM.Columns.Count Then Exit For
 

@@ -54,7 +54,7 @@ Module ModulePreviewValid
     ''' Returns "" when valid. Nothing becomes "", which hasWildDigits rejects, so a missing value
     ''' is reported invalid.
     ''' </summary>
-    Function valid_decimal(ByVal label As String, ByVal v) As Object
+    Function valid_decimal(ByVal label As String, ByVal v As Object) As Object
         Dim str As String = ""
         If v IsNot Nothing Then
             str = v.ToString()
@@ -72,7 +72,7 @@ Module ModulePreviewValid
     ''' Collects every failing rule, one "label | message" line each. required needs at least 2
     ''' characters, so a one-character value is reported as mandatory.
     ''' </summary>
-    Function valid_string(ByVal label As String, ByVal v, ByVal length As Integer, ByVal required As Boolean)
+    Function valid_string(ByVal label As String, ByVal v As Object, ByVal length As Integer, ByVal required As Boolean)
 
         Dim str As String = ""
         Dim lcPattern2 As String = "[^0-9]"

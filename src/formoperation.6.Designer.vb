@@ -53,6 +53,7 @@ Partial Class FormOperation
     Friend WithEvents ButtonSELexcel As System.Windows.Forms.Button
     Friend WithEvents SaveFileDialogExcel As System.Windows.Forms.SaveFileDialog
     Friend WithEvents SaveFileDialogPdf As System.Windows.Forms.SaveFileDialog
+    Friend WithEvents SaveFileDialogDormeria As System.Windows.Forms.SaveFileDialog
     Friend WithEvents ButtonEPFPrint As System.Windows.Forms.Button
     Friend WithEvents ButtonEPFpdf As System.Windows.Forms.Button
     Friend WithEvents ButtonEPFexcel As System.Windows.Forms.Button
