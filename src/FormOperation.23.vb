@@ -104,8 +104,11 @@ Partial Public Class FormOperation
         Next
 
         Me.KeyPreview = True
-        LoadGridFavourite()
-        LoadGridJFavourite()
+        ' Under Mono a DateTimePicker has no Text until its handle exists, and the grids' save
+        ' handlers, which Mono can raise while the form is first shown, read the value dates.
+        For Each picker In {DateTimePickerPDMvaluedate, DateTimePickerJDMvaluedate}
+            picker.Handle.ToString()
+        Next
         If paymentmethod = "" Then
             LabelHome_Click(LabelHome, EventArgs.Empty)
         Else
@@ -249,6 +252,12 @@ Partial Public Class FormOperation
 
     Private Sub LabelLogout_Click(sender As Object, e As EventArgs) Handles LabelLogout.Click
         logout()
+    End Sub
+
+    ''' <summary>The user's favourites are offered from the start (under Mono only once shown).</summary>
+    Private Sub FormOperation_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        LoadGridFavourite()
+        LoadGridJFavourite()
     End Sub
 
     Private Sub FormOperation_Activated(sender As Object, e As EventArgs) Handles Me.Activated

@@ -421,7 +421,6 @@ Partial Public Class FormOperation
         Me.CheckBoxMDMSelectAll.Size = New System.Drawing.Size(18, 17)
         Me.CheckBoxMDMSelectAll.TabIndex = 1
         Me.CheckBoxMDMSelectAll.UseVisualStyleBackColor = True
-        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewMDM.BackgroundColor = System.Drawing.Color.LightSteelBlue
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control
@@ -433,6 +432,7 @@ Partial Public Class FormOperation
         Me.DataGridViewMDM.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.DataGridViewMDM.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewMDM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.mdmcheckbox, Me.mdmfavourite})
+        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
         Me.DataGridViewMDM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewMDM.Enabled = False
         Me.DataGridViewMDM.Location = New System.Drawing.Point(4, 4)

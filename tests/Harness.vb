@@ -1,0 +1,159 @@
+Imports System.Collections.Concurrent
+Imports System.Runtime.ExceptionServices
+Imports System.Threading
+
+''' <summary>
+''' Drives the program's real forms: every test body runs on one UI thread (My.Forms keeps its
+''' default instances per thread), a timer there answers message boxes, file dialogs and the
+''' program's own dialogs, and Module1.root points at a fresh folder seeded through the store.
+''' </summary>
+Friend Module Harness
+    Public ReadOnly Messages As New List(Of String)
+    Public ReadOnly Answers As New Queue(Of DialogResult)
+    Public ReadOnly Files As New Queue(Of String)
+    Public ReadOnly Dialogs As New Queue(Of Action(Of Form))
+    Private ReadOnly Handled As New HashSet(Of Form)
+    Private ReadOnly Work As New BlockingCollection(Of Action)
+    Private UiThread As Thread
+    Private Failure As Exception
+
+    Public ReadOnly Property Forms As Global.ralmelix.My.MyProject.MyForms
+        Get
+            Return Global.ralmelix.My.MyProject.Forms
+        End Get
+    End Property
+
+    ''' <summary>Runs body on the UI thread and rethrows what it, or a dialog action, threw.</summary>
+    Public Sub OnUI(body As Action)
+        SyncLock Work
+            If UiThread Is Nothing Then
+                UiThread = New Thread(AddressOf RunLoop)
+                UiThread.SetApartmentState(ApartmentState.STA)
+                UiThread.IsBackground = True
+                UiThread.Start()
+            End If
+        End SyncLock
+        Dim done As New ManualResetEventSlim
+        Work.Add(Sub()
+                     Try
+                         Failure = Nothing
+                         body()
+                         Application.DoEvents()
+                     Catch ex As Exception
+                         If Failure Is Nothing Then Failure = ex
+                     Finally
+                         done.Set()
+                     End Try
+                 End Sub)
+        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread stuck; open forms left waiting")
+        If Failure IsNot Nothing Then ExceptionDispatchInfo.Capture(Failure).Throw()
+    End Sub
+
+    Private Sub RunLoop()
+        Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
+        AddHandler timer.Tick, AddressOf Answer
+        timer.Start()
+        While True
+            Work.Take()()
+        End While
+    End Sub
+
+    Private Sub Answer(sender As Object, e As EventArgs)
+        Handled.RemoveWhere(Function(f) Not f.Visible)
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            If Not f.Visible Or Handled.Contains(f) Then Continue For
+            Try
+                If f.GetType().Name = "MessageBoxForm" Then
+                    Handled.Add(f)
+                    Messages.Add(CStr(f.GetType().GetField("msgbox_text", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).GetValue(f)))
+                    f.DialogResult = If(Answers.Count > 0, Answers.Dequeue(), DialogResult.Yes)
+                ElseIf f.GetType().Name = "DialogForm" Then
+                    Handled.Add(f)
+                    Dim all = AllControls(f)
+                    Dim ok As Button = all.OfType(Of Button).First(Function(b) b.Text = "Open" Or b.Text = "Save" Or b.Text = "OK")
+                    If Files.Count = 0 Then
+                        f.DialogResult = DialogResult.Cancel
+                    Else
+                        all.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox)).Text = Files.Dequeue()
+                        ok.PerformClick()
+                    End If
+                ElseIf f.Modal And Dialogs.Count > 0 Then
+                    Handled.Add(f)
+                    Dialogs.Dequeue()(f)
+                End If
+            Catch ex As Exception
+                If Failure Is Nothing Then Failure = ex
+                f.Close()
+            End Try
+        Next
+    End Sub
+
+    Public Function AllControls(parent As Control) As List(Of Control)
+        Dim list As New List(Of Control)
+        For Each c As Control In parent.Controls
+            list.Add(c)
+            list.AddRange(AllControls(c))
+        Next
+        Return list
+    End Function
+
+    ''' <summary>
+    ''' A fresh program folder: no open forms, no session, the folders that FormMain makes, the
+    ''' bank's configuration (fixed.crt, options.crt) and the users given as name/password/role
+    ''' (role "Admin" or a role of roles.crt), each marked as having changed the password.
+    ''' </summary>
+    Public Function Fresh(ParamArray users As String()) As String
+        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+            Try
+                f.Dispose()
+            Catch ex As Exception
+            End Try
+        Next
+        Messages.Clear() : Answers.Clear() : Files.Clear() : Dialogs.Clear() : Handled.Clear()
+        Dim dir = Path.Combine(Path.GetTempPath(), "ralmelix-test-" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
+        Directory.CreateDirectory(dir & "system")
+        root = dir
+        current_username = "" : current_permission = "" : current_role = "" : current_special = "" : current_password = ""
+        enc_special = "" : paymentmethod = ""
+        Seed("system\fixed.crt", {"Debit Account", "1234567890"})
+        Seed("system\fixed.crt", {"Account Name", "Test Company"})
+        Seed("system\fixed.crt", {"Client ID", "51000"})
+        Seed("system\options.crt", {"Field", "Receiving Bank ID", "AFFIN", "100002322 - AFFIN BANK", "AMBANK", "100002089 - AMBANK"})
+        For i = 0 To users.Length - 1 Step 3
+            AddUser(users(i), users(i + 1), users(i + 2))
+        Next
+        Forms.FormMain.Show()
+        Return dir
+    End Function
+
+    Public Sub AddUser(name As String, password As String, role As String, Optional special As String = "")
+        Seed("system\users.crt", {"Username", name, "Password", password, "Role", role, "Status", "Active", "Special", special,
+             "Last Make Username", "admin", "Last Amend Username", "admin", "Last Make Date", "01/01/2026 00:00:00", "Last Amend Date", "01/01/2026 00:00:00"})
+        Seed("system\cp.crt", {"Username", name})
+    End Sub
+
+    ''' <summary>Appends one record of key, value pairs to root-relative file through the store.</summary>
+    Public Sub Seed(file As String, pairs As String())
+        Dim rec As New Dictionary(Of String, String)
+        For i = 0 To pairs.Length - 1 Step 2
+            rec.Add(pairs(i), pairs(i + 1))
+        Next
+        fw.InsertRecord(root & file, rec)
+    End Sub
+
+    Public Function Records(file As String) As List(Of Dictionary(Of String, String))
+        Return fr.ReadFile(root & file).Where(Function(l) l <> "").Select(Function(l) fr.ReadRecord(l)).ToList()
+    End Function
+
+    ''' <summary>Logs in through FormMain's own controls.</summary>
+    Public Sub Login(name As String, password As String)
+        Forms.FormMain.Show()
+        Forms.FormMain.TextBox1.Text = name
+        Forms.FormMain.TextBox2.Text = password
+        Forms.FormMain.Button1.PerformClick()
+    End Sub
+
+    Public Function Main() As FormOperation
+        Return Forms.FormOperation
+    End Function
+End Module
