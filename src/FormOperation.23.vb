@@ -48,17 +48,21 @@ Partial Public Class FormOperation
         Dim y As Integer = 0
         For Each group In menu
             Dim title As Label = group(0)
+            Dim shown As Boolean = False
             SplitContainer1.Panel1.Controls.Add(title)
             title.Visible = False
+            ' Visible reads False until the form is shown, so the layout keeps its own flags.
             For i = 2 To group.Length - 1 Step 2
                 Dim item As Label = group(i)
-                item.Visible = (group(1) = "" Or group(1) = paymentmethod) And Allowed(group(i + 1), "v")
-                If item.Visible And Not title.Visible Then
+                Dim visible As Boolean = (group(1) = "" Or group(1) = paymentmethod) And Allowed(group(i + 1), "v")
+                item.Visible = visible
+                If visible And Not shown Then
                     title.Location = New Point(0, y)
                     title.Visible = True
+                    shown = True
                     y += 31
                 End If
-                If item.Visible Then
+                If visible Then
                     item.Location = New Point(0, y)
                     y += 31
                 End If

@@ -66,7 +66,7 @@ Namespace Mono.WebKit
                     Dim font = If(isBold, bold, plain)
                     For Each word In WebUtility.HtmlDecode(child.InnerText).Replace(ChrW(160), " ").Split(" "c, vbCr, vbLf, vbTab)
                         If word = "" Then Continue For
-                        Dim r = Place(Size.Ceiling(g.MeasureString(word & " ", font)))
+                        Dim r = Place(Size.Ceiling(g.MeasureString(word, font)) + New Size(3, 0))
                         If draw Then g.DrawString(word, font, New SolidBrush(color), r.Location)
                     Next
                 ElseIf {"script", "style", "head", "title"}.Contains(name) Or child.NodeType <> HtmlNodeType.Element Then
