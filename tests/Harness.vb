@@ -45,7 +45,7 @@ Friend Module Harness
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromMinutes(2)) Then Throw New TimeoutException("UI thread stuck; open forms left waiting")
+        If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("UI thread stuck on: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f.Name = "MessageBoxForm", "", ""))) & "; messages: " & String.Join(" | ", Messages))
         If Failure IsNot Nothing Then ExceptionDispatchInfo.Capture(Failure).Throw()
     End Sub
 
@@ -53,9 +53,25 @@ Friend Module Harness
         Dim timer As New System.Windows.Forms.Timer With {.Interval = 50}
         AddHandler timer.Tick, AddressOf Answer
         timer.Start()
-        While True
-            Work.Take()()
-        End While
+        For Each item In Work.GetConsumingEnumerable()
+            item()
+        Next
+        timer.Dispose()
+    End Sub
+
+    ''' <summary>Closes every form and ends the UI thread, so that the test domain can unload.</summary>
+    Public Sub Finish()
+        If UiThread Is Nothing Then Return
+        OnUI(Sub()
+                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
+                     Try
+                         f.Dispose()
+                     Catch ex As Exception
+                     End Try
+                 Next
+             End Sub)
+        Work.CompleteAdding()
+        UiThread.Join(10000)
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
@@ -78,8 +94,20 @@ Friend Module Harness
                         ok.PerformClick()
                     End If
                 ElseIf f.Modal And Dialogs.Count > 0 Then
+                    ' Run from the dialog's own message loop: Mono does not tick a timer whose
+                    ' Tick is still running, and the action may raise message boxes of its own.
                     Handled.Add(f)
-                    Dialogs.Dequeue()(f)
+                    Dim action = Dialogs.Dequeue()
+                    f.BeginInvoke(New MethodInvoker(Sub()
+                                                        Try
+                                                            action(f)
+                                                        Catch ex As Exception
+                                                            If Failure Is Nothing Then Failure = ex
+                                                            f.Close()
+                                                        Finally
+                                                            Handled.Remove(f)
+                                                        End Try
+                                                    End Sub))
                 End If
             Catch ex As Exception
                 If Failure Is Nothing Then Failure = ex
@@ -153,7 +181,44 @@ Friend Module Harness
         Forms.FormMain.Button1.PerformClick()
     End Sub
 
+    ''' <summary>Clicks a control (a menu label, say) as a person would.</summary>
+    Public Sub Press(c As Control)
+        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+    End Sub
+
+    ''' <summary>Clicks a page element as a person would, through the browser stand-in.</summary>
+    Public Sub ClickElement(browser As WebBrowser, id As String)
+        browser.Document.GetElementById(id).RaiseEvent("onclick")
+    End Sub
+
+    ''' <summary>The id of the first element of the page whose name is name.</summary>
+    Public Function IdByName(browser As WebBrowser, prefix As String, name As String) As String
+        For i = 1 To 1000
+            Dim el = browser.Document.GetElementById(prefix & i)
+            If el IsNot Nothing AndAlso el.Name = prefix & name Then Return prefix & i
+        Next
+        Return Nothing
+    End Function
+
+    Public Function PageText(browser As WebBrowser) As String
+        Return browser.Document.Body.InnerText
+    End Function
+
     Public Function Main() As FormOperation
         Return Forms.FormOperation
     End Function
 End Module
+
+<CollectionDefinition("UI")>
+Public Class UICollection
+    Implements ICollectionFixture(Of UIThread)
+End Class
+
+''' <summary>Every test class joins the "UI" collection: one at a time, one UI thread, ended at the close.</summary>
+Public Class UIThread
+    Implements IDisposable
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        Finish()
+    End Sub
+End Class

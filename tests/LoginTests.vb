@@ -1,3 +1,4 @@
+<Collection("UI")>
 Public Class LoginTests
 
     <Fact>
