@@ -208,7 +208,7 @@ Partial Public Class FormOperation
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("ba").Value = datarray.Item("Beneficiary Account")
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("amount").Value = datarray.Item("Amount")
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("rbi").Value = datarray.Item("Receiving Bank ID")
-                    DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("pd").Value = datarray.Item("Recipient Others Payment Details")
+                    DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("pd").Value = datarray.Item("Recipient Other Payment Details")
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("rr").Value = datarray.Item("Recipient Reference")
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("nic").Value = datarray.Item("New IC")
                     DataGridViewPDM.Rows(DataGridViewPDM.Rows.Count - 2).Cells("oic").Value = datarray.Item("Old IC")

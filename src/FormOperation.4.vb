@@ -200,7 +200,7 @@ Partial Public Class FormOperation
                 Continue For
             End If
             ' The row header shows a 1-based position. The new-row placeholder gets no number.
-            row.HeaderCell.Value = row.Index + 1
+            row.HeaderCell.Value = (row.Index + 1).ToString
         Next
 
         For Each row As DataGridViewRow In DataGridViewJDM.Rows
@@ -223,7 +223,7 @@ Partial Public Class FormOperation
             If row.IsNewRow Then
                 Continue For
             End If
-            row.HeaderCell.Value = row.Index + 1
+            row.HeaderCell.Value = (row.Index + 1).ToString
         Next
 
         ' Totals are recomputed on every tick, after the amounts have been reformatted.

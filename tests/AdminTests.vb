@@ -1,11 +1,6 @@
 <Collection("UI")>
 Public Class AdminTests
 
-    Private Shared Sub SeedRole(role As String, permission As String, Optional status As String = "Active")
-        Seed("system\roles.crt", {"Role", role, "Permission", permission, "Status", status, "Last Make Username", "admin",
-             "Last Amend Username", "admin", "Last Make Date", "01/01/2026 00:00:00", "Last Amend Date", "01/01/2026 00:00:00"})
-    End Sub
-
     <Fact>
     Public Sub UserListUpdateButtonEditsTheUser()
         OnUI(Sub()

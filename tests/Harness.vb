@@ -45,7 +45,7 @@ Friend Module Harness
                          done.Set()
                      End Try
                  End Sub)
-        If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("UI thread stuck on: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.Name & If(f.Name = "MessageBoxForm", "", ""))) & "; messages: " & String.Join(" | ", Messages))
+        If Not done.Wait(TimeSpan.FromSeconds(60)) Then Throw New TimeoutException("UI thread stuck on: " & String.Join(", ", Application.OpenForms.Cast(Of Form).Where(Function(f) f.Visible).Select(Function(f) f.GetType().Name & ":" & f.Text)) & "; messages: " & String.Join(" | ", Messages))
         If Failure IsNot Nothing Then ExceptionDispatchInfo.Capture(Failure).Throw()
     End Sub
 
@@ -62,16 +62,23 @@ Friend Module Harness
     ''' <summary>Closes every form and ends the UI thread, so that the test domain can unload.</summary>
     Public Sub Finish()
         If UiThread Is Nothing Then Return
-        OnUI(Sub()
-                 For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-                     Try
-                         f.Dispose()
-                     Catch ex As Exception
-                     End Try
-                 Next
-             End Sub)
+        OnUI(AddressOf DisposeForms)
         Work.CompleteAdding()
         UiThread.Join(10000)
+    End Sub
+
+    ''' <summary>
+    ''' Disposes the open forms and the program's default instances (hidden dialogs too), so
+    ''' that the next test gets new ones and none is left for the finalizer.
+    ''' </summary>
+    Private Sub DisposeForms()
+        Dim instances = Forms.GetType().GetFields(Reflection.BindingFlags.Public Or Reflection.BindingFlags.Instance).Select(Function(fi) TryCast(fi.GetValue(Forms), Form))
+        For Each f In Application.OpenForms.Cast(Of Form).Concat(instances).Where(Function(x) x IsNot Nothing).ToArray()
+            Try
+                f.Dispose()
+            Catch ex As Exception
+            End Try
+        Next
     End Sub
 
     Private Sub Answer(sender As Object, e As EventArgs)
@@ -90,8 +97,11 @@ Friend Module Harness
                     If Files.Count = 0 Then
                         f.DialogResult = DialogResult.Cancel
                     Else
-                        all.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox)).Text = Files.Dequeue()
-                        ok.PerformClick()
+                        Dim name = Files.Dequeue()
+                        f.BeginInvoke(New MethodInvoker(Sub()
+                                                            all.OfType(Of ComboBox).First(Function(c) c.GetType() Is GetType(ComboBox) AndAlso c.DropDownStyle = ComboBoxStyle.DropDown).Text = name
+                                                            ok.PerformClick()
+                                                        End Sub))
                     End If
                 ElseIf f.Modal And Dialogs.Count > 0 Then
                     ' Run from the dialog's own message loop: Mono does not tick a timer whose
@@ -131,15 +141,13 @@ Friend Module Harness
     ''' (role "Admin" or a role of roles.crt), each marked as having changed the password.
     ''' </summary>
     Public Function Fresh(ParamArray users As String()) As String
-        For Each f As Form In Application.OpenForms.Cast(Of Form).ToArray()
-            Try
-                f.Dispose()
-            Catch ex As Exception
-            End Try
-        Next
+        DisposeForms()
         Messages.Clear() : Answers.Clear() : Files.Clear() : Dialogs.Clear() : Handled.Clear()
         Dim dir = Path.Combine(Path.GetTempPath(), "ralmelix-test-" & Guid.NewGuid().ToString("N").Substring(0, 8)) & "/"
         Directory.CreateDirectory(dir & "system")
+        For Each page In Directory.GetFiles(Path.GetDirectoryName(GetType(FormMain).Assembly.Location), "*tc.html")
+            File.Copy(page, dir & Path.GetFileName(page))
+        Next
         root = dir
         current_username = "" : current_permission = "" : current_role = "" : current_special = "" : current_password = ""
         enc_special = "" : paymentmethod = ""
@@ -183,7 +191,34 @@ Friend Module Harness
 
     ''' <summary>Clicks a control (a menu label, say) as a person would.</summary>
     Public Sub Press(c As Control)
-        GetType(Control).GetMethod("OnClick", Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance).Invoke(c, {EventArgs.Empty})
+        Raise(c, "OnClick", EventArgs.Empty)
+    End Sub
+
+    ''' <summary>Raises a control's event as Windows Forms does, e.g. Raise(grid, "OnCellEndEdit", args).</summary>
+    Public Sub Raise(c As Control, method As String, e As EventArgs)
+        c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
+    End Sub
+
+    ''' <summary>Adds a grid row with the given column values and ends its edit, which saves the batch.</summary>
+    Public Sub TypeRow(grid As DataGridView, ParamArray cells As String())
+        Dim row = grid.Rows(grid.Rows.Add())
+        For i = 0 To cells.Length - 1 Step 2
+            row.Cells(cells(i)).Value = cells(i + 1)
+        Next
+        Raise(grid, "OnCellEndEdit", New DataGridViewCellEventArgs(3, row.Index))
+    End Sub
+
+    ''' <summary>Records that the user accepted the terms of this version for the given methods.</summary>
+    Public Sub AcceptTerms(user As String, ParamArray methods As String())
+        Dim vi = FileVersionInfo.GetVersionInfo(GetType(FormMain).Assembly.Location)
+        For Each m In methods
+            Seed(m & vi.FileMajorPart & "." & vi.FileMinorPart & "." & vi.FileBuildPart & "." & vi.FilePrivatePart & ".crt", {"Username", user})
+        Next
+    End Sub
+
+    Public Sub SeedRole(role As String, permission As String, Optional status As String = "Active")
+        Seed("system\roles.crt", {"Role", role, "Permission", permission, "Status", status, "Last Make Username", "admin",
+             "Last Amend Username", "admin", "Last Make Date", "01/01/2026 00:00:00", "Last Amend Date", "01/01/2026 00:00:00"})
     End Sub
 
     ''' <summary>Clicks a page element as a person would, through the browser stand-in.</summary>

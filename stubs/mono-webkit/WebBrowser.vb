@@ -96,6 +96,7 @@ Namespace Mono.WebKit
 
         Public Function Load(handle As IntPtr, width As Integer, height As Integer) As Boolean
             Me.handle = handle
+            Page = New Document(Me)
             Dim host = Control.FromHandle(handle)
             If host IsNot Nothing Then
                 view = New PageView(Me)
@@ -270,11 +271,16 @@ Namespace Mono.WebKit
         Public Sub New(browser As Engine)
             Me.Browser = browser
             Page = Me
-            Html = Dom.DocumentNode
+            Load("")
         End Sub
 
         Public Sub Write(text As String) Implements IDocument.Write
-            written &= text
+            Load(written & text)
+        End Sub
+
+        ''' <summary>The page becomes text (what DocumentText sets).</summary>
+        Friend Sub Load(text As String)
+            written = text
             Dom.LoadHtml(written)
             Html = Dom.DocumentNode
             Elements.Clear()
@@ -425,7 +431,7 @@ Namespace Mono.WebKit
                 Return Html.OuterHtml
             End Get
             Set(value As String)
-                InnerHTML = value
+                If Html Is Page.Html Then Page.Load(value) Else InnerHTML = value
             End Set
         End Property
 

@@ -1,0 +1,106 @@
+<Collection("UI")>
+Public Class GiroTests
+    Private Const Maker As String = "{CheckBoxPDMv}{CheckBoxPDMae}{CheckBoxPDMep}{CheckBoxPFVv}{CheckBoxPFVep}{CheckBoxEPFv}{CheckBoxEPFae}{CheckBoxMFv}{CheckBoxMFae}{CheckBoxRv}"
+
+    ''' <summary>A GIRO maker logged in, GIRO chosen on the home page, the data maker open.</summary>
+    Private Shared Function StartGiro() As String
+        Dim dir = Fresh("gina", "gina1234", "Maker")
+        SeedRole("Maker", Maker)
+        AcceptTerms("gina", "Giro")
+        Login("gina", "gina1234")
+        Main().ButtonMDGiro.PerformClick()
+        Press(Main().LabelPDM)
+        Return dir
+    End Function
+
+    Private Shared Sub TypeBeneficiary(name As String, amount As String)
+        TypeRow(Main().DataGridViewPDM, "bn", name, "ba", "1122334455", "amount", amount, "rbi", "100002322 - AFFIN BANK", "pd", "INVOICE 42", "rr", "REF " & name)
+    End Sub
+
+    <Fact>
+    Public Sub TermsMustBeAcceptedBeforeGiro()
+        OnUI(Sub()
+                 Fresh("gina", "gina1234", "Maker")
+                 SeedRole("Maker", Maker)
+                 Login("gina", "gina1234")
+                 Dialogs.Enqueue(Sub(f) CType(f, FormGiroTerms).ButtonBack.PerformClick())
+                 Main().ButtonMDGiro.PerformClick()
+                 Assert.Equal("", paymentmethod)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim terms = CType(f, FormGiroTerms)
+                                     Raise(terms, "OnActivated", EventArgs.Empty)
+                                     Assert.Contains("Terms and Conditions", terms.WebBrowser1.DocumentText)
+                                     terms.ButtonAgree.PerformClick()
+                                 End Sub)
+                 Main().ButtonMDGiro.PerformClick()
+                 Assert.Equal("G", paymentmethod)
+                 Assert.True(Main().LabelPDM.Visible And Main().LabelMF.Visible And Not Main().LabelJDM.Visible)
+                 Main().logout()
+                 Login("gina", "gina1234")
+                 Main().ButtonMDGiro.PerformClick()
+                 Assert.Equal("G", paymentmethod)
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub BatchIsSavedListedGeneratedAndViewed()
+        OnUI(Sub()
+                 Dim dir = StartGiro()
+                 Main().TextBoxPDMrrp.Text = "PAYROLL"
+                 TypeBeneficiary("ALI", "100.50")
+                 TypeBeneficiary("BALA", "20")
+                 Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single()
+                 Assert.Equal({"ALI", "BALA"}, Records(batch.Substring(dir.Length)).Select(Function(r) r("Beneficiary Name")))
+
+                 Press(Main().LabelMD)
+                 Assert.Contains("Created a GIRO File", PageText(Main().WebBrowserMD))
+                 Assert.Contains("Pending", PageText(Main().WebBrowserMD))
+
+                 Press(Main().LabelPDM)
+                 Main().TextBoxPDMrrp.Text = "PAYROLL"
+                 Files.Enqueue(dir & "out.mzh")
+                 Main().ButtonPDMgenerate.PerformClick()
+                 Assert.StartsWith("OP-0032 : File converted successfully", Messages.Last())
+                 Assert.Single(Directory.GetFiles(dir & "data", "*_*-gina.dat", SearchOption.AllDirectories))
+
+                 Press(Main().LabelPFV)
+                 Files.Enqueue(dir & "out.mzh")
+                 Main().ButtonPFVBrowse.PerformClick()
+                 Dim page = PageText(Main().WebBrowserPFV)
+                 Assert.Contains("ALI", page)
+                 Assert.Contains("BALA", page)
+                 Assert.Contains("120.50", page)
+                 Press(Main().LabelMD)
+                 Assert.Contains("Generated", PageText(Main().WebBrowserMD))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GenerationRefusesABlankFormAndABadAmount()
+        OnUI(Sub()
+                 StartGiro()
+                 Main().ButtonPDMgenerate.PerformClick()
+                 Assert.Contains("OP-0020 : Blank form.", Messages.Last())
+                 Main().TextBoxPDMrrp.Text = "PAYROLL"
+                 TypeBeneficiary("ALI", "2000000")
+                 Main().ButtonPDMgenerate.PerformClick()
+                 Assert.Contains("OP-0023A : Maximum amount per row is MYR 1,000,000.00.", Messages.Last())
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub RecordsAreCopiedFromASavedBatch()
+        OnUI(Sub()
+                 Dim dir = StartGiro()
+                 TypeBeneficiary("ALI", "100.50")
+                 TypeBeneficiary("BALA", "20.00")
+                 Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single()
+                 Main().DataGridViewPDM.Rows.Clear()
+                 Files.Enqueue(batch)
+                 Main().ButtonPDMcopy.PerformClick()
+                 Dim rows = Main().DataGridViewPDM.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).ToList()
+                 Assert.Equal({"ALI", "BALA"}, rows.Select(Function(r) CStr(r.Cells("bn").Value)))
+                 Assert.Equal({"INVOICE 42", "INVOICE 42"}, rows.Select(Function(r) CStr(r.Cells("pd").Value)))
+             End Sub)
+    End Sub
+End Class
