@@ -251,7 +251,8 @@ Partial Public Class FormOperation
         paymentmethod = ""
         FormSession.Hide()
         FormMain.Show()
-        Me.Close()
+        ' Posted, as logout also runs inside Load, where Mono cannot close the form.
+        BeginInvoke(New MethodInvoker(AddressOf Close))
     End Sub
 
     Private Sub LabelLogout_Click(sender As Object, e As EventArgs) Handles LabelLogout.Click

@@ -23,7 +23,8 @@ Partial Public Class FormOperation
         If rbis Is Nothing Then
             MsgBox("Incomplete initialization, please import Master Bank Listing.")
             FormMain.Show()
-            Me.Close()
+            ' Posted: under Mono a form closed inside its own Load throws from Show.
+            BeginInvoke(New MethodInvoker(AddressOf Close))
             Return
         End If
 

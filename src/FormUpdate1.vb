@@ -13,9 +13,11 @@ Public Class FormUpdate1
     End Sub
 
     Private Function ReadEntry(zip As ZipFile, name As String) As String
-        Using ms As New MemoryStream
-            zip(name).ExtractWithPassword(ms, zippassword)
-            Return System.Text.Encoding.UTF8.GetString(ms.ToArray()).Trim
+        Dim ms As New MemoryStream
+        zip(name).ExtractWithPassword(ms, zippassword)
+        ms.Position = 0
+        Using reader As New StreamReader(ms)
+            Return reader.ReadToEnd.Trim
         End Using
     End Function
 

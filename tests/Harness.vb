@@ -183,10 +183,12 @@ Friend Module Harness
 
     ''' <summary>Logs in through FormMain's own controls.</summary>
     Public Sub Login(name As String, password As String)
+        Application.DoEvents()
         Forms.FormMain.Show()
         Forms.FormMain.TextBox1.Text = name
         Forms.FormMain.TextBox2.Text = password
         Forms.FormMain.Button1.PerformClick()
+        Application.DoEvents()
     End Sub
 
     ''' <summary>Clicks a control (a menu label, say) as a person would.</summary>
@@ -195,7 +197,7 @@ Friend Module Harness
     End Sub
 
     ''' <summary>Raises a control's event as Windows Forms does, e.g. Raise(grid, "OnCellEndEdit", args).</summary>
-    Public Sub Raise(c As Control, method As String, e As EventArgs)
+    Public Sub Raise(c As Object, method As String, e As EventArgs)
         c.GetType().GetMethod(method, Reflection.BindingFlags.NonPublic Or Reflection.BindingFlags.Instance, Nothing, {e.GetType()}, Nothing).Invoke(c, {e})
     End Sub
 
