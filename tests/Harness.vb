@@ -241,6 +241,14 @@ Friend Module Harness
         Return browser.Document.Body.InnerText
     End Function
 
+    ''' <summary>The text of a PDF, by pdftotext of Debian's poppler-utils.</summary>
+    Public Function PdfText(file As String) As String
+        Dim p = Process.Start(New ProcessStartInfo("pdftotext", "-layout """ & file & """ -") With {.UseShellExecute = False, .RedirectStandardOutput = True})
+        Dim text = p.StandardOutput.ReadToEnd()
+        p.WaitForExit()
+        Return text
+    End Function
+
     Public Function Main() As FormOperation
         Return Forms.FormOperation
     End Function
