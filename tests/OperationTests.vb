@@ -39,6 +39,9 @@ Public Class OperationTests
                      Assert.Equal({pair.Value.Name}, m.SplitContainer1.Panel2.Controls.Cast(Of Control).Where(Function(c) c.Visible).Select(Function(c) c.Name))
                      Assert.Equal({pair.Key.Name}, m.SplitContainer1.Panel1.Controls.OfType(Of Label).Where(Function(l) l.BackColor = Color.MidnightBlue).Select(Function(l) l.Name))
                  Next
+                 Assert.Contains("MGeB Payment Terms and Conditions", m.WebBrowserTC.DocumentText)
+                 m.ButtonTCGIRO.PerformClick()
+                 Assert.Contains("IBG (GIRO) Terms and Conditions", m.WebBrowserTC.DocumentText)
              End Sub)
     End Sub
 
