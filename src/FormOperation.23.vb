@@ -69,42 +69,27 @@ Partial Public Class FormOperation
             Next
         Next
 
-        For Each b As Button In {ButtonRexcel, ButtonRpdf, ButtonRPrint}
-            b.Visible = Allowed("R", "ep")
-        Next
-        For Each b As Button In {ButtonUALexcel, ButtonUALpdf, ButtonUALPrint}
-            b.Visible = Allowed("UAL", "ep")
-        Next
-        For Each b As Button In {ButtonSELexcel, ButtonSELpdf, ButtonSELPrint}
-            b.Visible = Allowed("SEL", "ep")
-        Next
-        For Each b As Button In {ButtonEPFexcel, ButtonEPFpdf, ButtonEPFPrint}
-            b.Visible = Allowed("EPF", "ep")
-        Next
-        For Each b As Button In {ButtonEJFexcel, ButtonEJFpdf, ButtonEJFPrint}
-            b.Visible = Allowed("EJF", "ep")
-        Next
-        For Each b As Button In {ButtonASexcel, ButtonASpdf, ButtonASPrint}
-            b.Visible = Allowed("AS", "ep")
-        Next
-        For Each b As Button In {ButtonMFexcel, ButtonMFpdf, ButtonMFPrint}
-            b.Visible = Allowed("MF", "ep")
-        Next
-        For Each b As Button In {ButtonJFexcel, ButtonJFpdf, ButtonJFprint}
-            b.Visible = Allowed("JF", "ep")
-        Next
-        For Each b As Button In {ButtonMgebFexcel, ButtonMgebFpdf, ButtonMgebFprint}
-            b.Visible = Allowed("MFM", "ep")
-        Next
-        For Each b As Button In {ButtonBRexcel, ButtonBRpdf, ButtonBRprint}
-            b.Visible = Allowed("BR", "ep")
-        Next
-        ButtonPFVPrint.Visible = Allowed("PFV", "ep")
-        ButtonJFVPrint.Visible = Allowed("JFV", "ep")
-        ButtonEPFencrypt.Visible = Allowed("EPF", "ae")
-        ButtonEJFencrypt.Visible = Allowed("EJF", "ae")
-        For Each c As Control In {RadioButtonFO_giro1, RadioButtonFO_giro2, Button_giro, RadioButtonFO_jompay1, RadioButtonFO_jompay2, Button_jompay, RadioButtonFO_mgeb1, RadioButtonFO_mgeb2, Button_mgeb}
-            c.Visible = Allowed("FO", "ae")
+        ' Export and print buttons need the area's "ep" token, encrypt and folder choices its "ae".
+        Dim gates As New List(Of Object()) From {
+            New Object() {"R", "ep", ButtonRexcel, ButtonRpdf, ButtonRPrint},
+            New Object() {"UAL", "ep", ButtonUALexcel, ButtonUALpdf, ButtonUALPrint},
+            New Object() {"SEL", "ep", ButtonSELexcel, ButtonSELpdf, ButtonSELPrint},
+            New Object() {"EPF", "ep", ButtonEPFexcel, ButtonEPFpdf, ButtonEPFPrint},
+            New Object() {"EJF", "ep", ButtonEJFexcel, ButtonEJFpdf, ButtonEJFPrint},
+            New Object() {"AS", "ep", ButtonASexcel, ButtonASpdf, ButtonASPrint},
+            New Object() {"MF", "ep", ButtonMFexcel, ButtonMFpdf, ButtonMFPrint},
+            New Object() {"JF", "ep", ButtonJFexcel, ButtonJFpdf, ButtonJFprint},
+            New Object() {"MFM", "ep", ButtonMgebFexcel, ButtonMgebFpdf, ButtonMgebFprint},
+            New Object() {"BR", "ep", ButtonBRexcel, ButtonBRpdf, ButtonBRprint},
+            New Object() {"PFV", "ep", ButtonPFVPrint},
+            New Object() {"JFV", "ep", ButtonJFVPrint},
+            New Object() {"EPF", "ae", ButtonEPFencrypt},
+            New Object() {"EJF", "ae", ButtonEJFencrypt},
+            New Object() {"FO", "ae", RadioButtonFO_giro1, RadioButtonFO_giro2, Button_giro, RadioButtonFO_jompay1, RadioButtonFO_jompay2, Button_jompay, RadioButtonFO_mgeb1, RadioButtonFO_mgeb2, Button_mgeb}}
+        For Each gate In gates
+            For i = 2 To gate.Length - 1
+                CType(gate(i), Control).Visible = Allowed(gate(0), gate(1))
+            Next
         Next
 
         Me.KeyPreview = True
