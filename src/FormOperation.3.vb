@@ -432,7 +432,7 @@ Partial Public Class FormOperation
         Me.DataGridViewMDM.ColumnHeadersDefaultCellStyle = DataGridViewCellStyle1
         Me.DataGridViewMDM.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewMDM.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.mdmcheckbox, Me.mdmfavourite})
-        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.DisplayedCells
+        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         Me.DataGridViewMDM.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewMDM.Enabled = False
         Me.DataGridViewMDM.Location = New System.Drawing.Point(4, 4)
