@@ -76,6 +76,19 @@ Public Class GiroTests
     End Sub
 
     <Fact>
+    Public Sub ClockTickFormatsAmountsAndTotals()
+        OnUI(Sub()
+                 StartGiro()
+                 TypeBeneficiary("ALI", "100.5")
+                 TypeBeneficiary("BALA", "20")
+                 Raise(Main().Timer1, "OnTick", EventArgs.Empty)
+                 Assert.Equal("100.50", Main().DataGridViewPDM.Rows(0).Cells("amount").Value)
+                 Assert.Equal("120.50", Main().TextBoxPDMtotal.Text)
+                 Assert.Contains("gina", Main().LabelTop.Text)
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub GenerationRefusesABlankFormAndABadAmount()
         OnUI(Sub()
                  StartGiro()
