@@ -76,6 +76,25 @@ Public Class GiroTests
     End Sub
 
     <Fact>
+    Public Sub TickedRowsAreRemovedFromTheBatch()
+        OnUI(Sub()
+                 Dim dir = StartGiro()
+                 Main().ButtonPDMRemove.PerformClick()
+                 Assert.Equal("OP-0020 : No record is selected.", Messages.Last())
+                 For Each name In {"ALI", "BALA", "CHONG"}
+                     TypeBeneficiary(name, "10")
+                 Next
+                 Main().DataGridViewPDM.Rows(1).Cells("checkbox").Value = 1
+                 Main().ButtonPDMRemove.PerformClick()
+                 Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
+                 Assert.Equal({"ALI", "CHONG"}, Records(batch).Select(Function(r) r("Beneficiary Name")))
+                 Press(Main().CheckBoxPDMSelectAll)
+                 Main().ButtonPDMRemove.PerformClick()
+                 Assert.Empty(Records(batch))
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub ClockTickFormatsAmountsAndTotals()
         OnUI(Sub()
                  StartGiro()
