@@ -135,4 +135,24 @@ Public Class GiroTests
                  Assert.Equal({"INVOICE 42", "INVOICE 42"}, rows.Select(Function(r) CStr(r.Cells("pd").Value)))
              End Sub)
     End Sub
+    <Fact>
+    Public Sub TickedRowsBecomeFavouritesThatFillTheNextRow()
+        OnUI(Sub()
+                 Dim dir = StartGiro()
+                 TypeBeneficiary("ALI", "100.50")
+                 Main().DataGridViewPDM.Rows(0).Cells("checkbox").Value = 1
+                 Main().ButtonPDMaddfavourite.PerformClick()
+                 Assert.Equal("OP-0034 : All the non-duplicated lines added as favourite.", Messages.Last())
+                 Assert.Equal("100.50", Records("system\gina_favourite.crt").Single()("TextBoxMFamount"))
+                 Main().DataGridViewPDM.Rows(0).Cells("amount").Value = "7"
+                 Answers.Enqueue(DialogResult.Yes) : Answers.Enqueue(DialogResult.No)
+                 Main().ButtonPDMaddfavourite.PerformClick()
+                 Assert.Equal("100.50", Records("system\gina_favourite.crt").Single()("TextBoxMFamount"))
+
+                 Main().DataGridViewPDM.CurrentCell = Main().DataGridViewPDM.Rows(1).Cells("bn")
+                 Main().ComboBoxPDMFavourite.SelectedItem = "ALI - 1122334455 - 100002322 - AFFIN BANK"
+                 Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
+                 Assert.Equal({"7", "100.50"}, Records(batch).Select(Function(r) r("Amount")))
+             End Sub)
+    End Sub
 End Class

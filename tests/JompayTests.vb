@@ -47,4 +47,62 @@ Public Class JompayTests
                  Assert.Contains("OP-0021 : Invalid Biller Code.", Messages.Last())
              End Sub)
     End Sub
+    <Fact>
+    Public Sub TickedRowsBecomeFavouritesThatFillTheNextRow()
+        OnUI(Sub()
+                 Dim dir = StartJompay()
+                 TypeRow(Main().DataGridViewJDM, "jbc", "4002", "jbn", "POWER", "jamount", "55.10", "jrrn", "ACC#1", "jarn", "")
+                 Main().DataGridViewJDM.Rows(0).Cells("jcheckbox").Value = 1
+                 Main().ButtonJDMaddfavourite.PerformClick()
+                 Assert.Contains("OP-0025 : Ref-1 has prohibited characters.", Messages.Last())
+                 Main().DataGridViewJDM.Rows(0).Cells("jrrn").Value = "ACC123"
+                 Main().ButtonJDMaddfavourite.PerformClick()
+                 Assert.Equal("OP-0034 : All the non-duplicated lines added as favourite.", Messages.Last())
+                 Assert.Equal("4002ACC123", Records("system\jo_jfavourite.crt").Single()("id"))
+
+                 Main().DataGridViewJDM.CurrentCell = Main().DataGridViewJDM.Rows(1).Cells("jbc")
+                 Main().ComboBoxJDMFavourite.SelectedItem = "4002 - POWER - ACC123"
+                 Dim batch = Directory.GetFiles(dir & "datajom", "*-jo.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
+                 Assert.Equal({"ACC123", "ACC123"}, Records(batch).Select(Function(r) r("Recipient Reference No")))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub GeneratedFileIsCopiedBackAndItsRowsRemoved()
+        OnUI(Sub()
+                 Dim dir = StartJompay()
+                 TypeRow(Main().DataGridViewJDM, "jbc", "4002", "jbn", "POWER", "jamount", "55.10", "jrrn", "ACC123", "jarn", "")
+                 TypeRow(Main().DataGridViewJDM, "jbc", "4002", "jbn", "POWER", "jamount", "9.90", "jrrn", "ACC456", "jarn", "FLAT 2")
+                 Main().TextBoxJDMrrp.Text = "BILLS"
+                 Files.Enqueue(dir & "bills.mzh")
+                 Main().ButtonJDMgenerate.PerformClick()
+                 Files.Enqueue(dir & "bills.mzh")
+                 Main().ButtonJDMcopy.PerformClick()
+                 Assert.Equal("BILLS", Main().TextBoxJDMrrp.Text)
+                 Dim batch = Directory.GetFiles(dir & "datajom", "*-jo.dat", SearchOption.AllDirectories).Single(Function(f) Not Path.GetFileName(f).Contains("_")).Substring(dir.Length)
+                 Assert.Equal({"ACC123", "ACC456"}, Records(batch).Select(Function(r) r("Recipient Reference No")))
+                 Assert.Equal("FLAT 2", Records(batch)(1)("Additional Reference No"))
+
+                 Press(Main().CheckBoxJDMSelectAll)
+                 Main().ButtonJDMRemove.PerformClick()
+                 Assert.Empty(Records(batch))
+             End Sub)
+    End Sub
+
+    <Fact>
+    Public Sub TextFileIsEncryptedAndLogged()
+        OnUI(Sub()
+                 Dim dir = Fresh("jo", "jo123456", "Biller")
+                 SeedRole("Biller", "{CheckBoxEJFv}{CheckBoxEJFae}")
+                 File.WriteAllText(dir & "bills.txt", "F|BILLS|DEC|" & vbCrLf & "C|1|10.00|")
+                 Login("jo", "jo123456")
+                 Press(Main().LabelEJF)
+                 Files.Enqueue(dir & "bills.txt")
+                 Main().ButtonEJFencrypt.PerformClick()
+                 Assert.Equal("OP-0010 : File has been successfully encrypted as " & dir & "bills.mzh", Messages.Last())
+                 Assert.Equal({"Test Company", "F|BILLS|DEC|" & vbCrLf & "C|1|10.00|"}, fr.ReadFile(dir & "bills.mzh"))
+                 Main().ButtonEJFfilter.PerformClick()
+                 Assert.Contains("bills.mzh", PageText(Main().WebBrowserEJF))
+             End Sub)
+    End Sub
 End Class
