@@ -1,0 +1,78 @@
+<Collection("UI")>
+Public Class MgebTests
+
+    ''' <summary>An MGeB maker logged in with the in-house payment type chosen.</summary>
+    Private Shared Function StartInHouse(permission As String) As String
+        Dim dir = Fresh("mo", "mo123456", "Mgeb")
+        SeedRole("Mgeb", permission)
+        Login("mo", "mo123456")
+        Press(Main().LabelMgebDM)
+        Main().ComboBoxMGEBPaymentType.SelectedItem = "INHOUSE"
+        Return dir
+    End Function
+
+    ''' <summary>Pastes tab-separated in-house rows (from Template Name, the first column shown) at the first row, as Ctrl+V does.</summary>
+    Private Shared Sub Paste(ParamArray rows As String())
+        Clipboard.SetText(String.Join(vbCrLf, rows.Select(Function(r) "TPL" & vbTab & "1234567890" & vbTab & "MYR" & vbTab & r.Split("|"c)(1) & vbTab & Now.ToString("ddMMyyyy") & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "1122334455" & vbTab & r.Split("|"c)(0) & vbTab & "INV 1" & vbTab & vbTab & vbTab & vbTab & vbTab & "1")))
+        ' Entering the new row makes Mono commit it and move to the next new row, so the cell is chosen again.
+        Main().DataGridViewMDM.CurrentCell = Main().DataGridViewMDM.Rows(0).Cells(3)
+        Main().DataGridViewMDM.CurrentCell = Main().DataGridViewMDM.Rows(0).Cells(3)
+        Raise(Main().DataGridViewMDM, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
+    End Sub
+
+    Private Shared Function Table() As DataTable
+        Return CType(Main().DataGridViewMDM.DataSource, DataTable)
+    End Function
+
+    <Fact>
+    Public Sub PastedRowsArePreviewedGeneratedReportedViewedAndCopiedBack()
+        OnUI(Sub()
+                 Dim dir = StartInHouse("{CheckBoxMDMv}{CheckBoxRv}{CheckBoxRep}")
+                 Main().TextBoxMGEBPayment.Text = "SALARY"
+                 Paste("ALI|100.5", "BALA|20.00")
+                 Assert.Equal(2, Table().Rows.Count)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormMgebPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.True("MGeB Validation PASSED" = preview.Label2.Text, preview.TextBoxError.Text)
+                                     Files.Enqueue(dir & "BT-1-SALARY.csv")
+                                     preview.ButtonMDMgenerate.PerformClick()
+                                 End Sub)
+                 Main().ButtonMDMpreview.PerformClick()
+                 Assert.Contains("Amount has been auto-corrected", Messages)
+                 Assert.Equal("OP-0032 : File converted successfully and saved as " & dir & "BT-1-SALARY.csv", Messages.Last())
+                 Dim lines = File.ReadAllLines(dir & "BT-1-SALARY.csv")
+                 Assert.Equal(2, lines.Length)
+                 Assert.StartsWith("""69001000"",""INHOUSE"",""TPL"",""1234567890"",""MYR"",""100.50""", lines(0))
+                 Assert.Equal(0, Table().Rows.Count)
+
+                 Press(Main().LabelR)
+                 Main().TabControlR.SelectedTab = Main().TabPageRM
+                 Main().ButtonRMfilter.PerformClick()
+                 Assert.Contains("SALARY", PageText(Main().WebBrowserR))
+                 Files.Enqueue(dir & "report.pdf")
+                 Main().ButtonRpdf.PerformClick()
+                 Assert.Contains("SALARY", PdfText(dir & "report.pdf"))
+                 Files.Enqueue(dir & "report.xls")
+                 Main().ButtonRexcel.PerformClick()
+                 Assert.Equal(Main().WebBrowserR.DocumentText, File.ReadAllText(dir & "report.xls"))
+
+                 Press(Main().LabelMgebFV)
+                 Files.Enqueue(dir & "BT-1-SALARY.csv")
+                 Main().ButtonMgebFVBrowse.PerformClick()
+                 Assert.Contains("BALA", PageText(Main().WebBrowserMgebFV))
+                 Files.Enqueue(dir & "view.csv")
+                 Main().ButtonMgebFVPrint.PerformClick()
+                 Assert.Contains("""Beneficiary Name"",", File.ReadAllText(dir & "view.csv"))
+
+                 Press(Main().LabelMgebDM)
+                 Files.Enqueue(dir & "BT-1-SALARY.csv")
+                 Main().ButtonMGEBCopy.PerformClick()
+                 Assert.Equal({"ALI", "BALA"}, Table().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Beneficiary Name *"))))
+                 File.Copy(dir & "BT-1-SALARY.csv", dir & "TT-1-SALARY.csv")
+                 Files.Enqueue(dir & "TT-1-SALARY.csv")
+                 Main().ButtonMGEBCopy.PerformClick()
+                 Assert.Equal("OP0051:File prefix is not starts with 'INHOUSE'", Messages.Last())
+             End Sub)
+    End Sub
+End Class
