@@ -75,4 +75,51 @@ Public Class MgebTests
                  Assert.Equal("OP0051:File prefix is not starts with 'INHOUSE'", Messages.Last())
              End Sub)
     End Sub
+    <Fact>
+    Public Sub TickedRowsBecomeFavouritesThatAreListedFilledEditedAndDeleted()
+        OnUI(Sub()
+                 StartInHouse("{CheckBoxMDMv}{CheckBoxMFMv}{CheckBoxMFMae}{CheckBoxMFae}")
+                 Paste("ALI|100.50", "BALA|20.00")
+                 Dialogs.Enqueue(Sub(f) CType(f, FormMgebPreview).ButtonMDMCancel.PerformClick())
+                 Main().ButtonMDMpreview.PerformClick()
+                 For Each row In Main().DataGridViewMDM.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow)
+                     row.Cells("mdmcheckbox").Value = 1
+                 Next
+                 Main().ButtonMDMAddFavourite.PerformClick()
+                 Assert.Equal("OP-0034 : All the non-duplicated lines added as favourite.", Messages.Last())
+                 Assert.Equal({"690010001234567890ALI1122334455", "690010001234567890BALA1122334455"}, Records("system\mo_InHouse_mgebfavourite.crt").Select(Function(r) r("id")))
+
+                 Dim grid = Main().DataGridViewMDM
+                 grid.CurrentCell = grid.Rows(1).Cells("mdmfavourite")
+                 grid.BeginEdit(True)
+                 CType(grid.EditingControl, ComboBox).SelectedItem = "1234567890 - ALI - 1122334455"
+                 Assert.Equal("ALI", Table().Rows(1)("Beneficiary Name *"))
+
+                 Press(Main().LabelMgebF)
+                 Main().ComboBoxMGEBFPaymentType.SelectedIndex = 1
+                 Assert.Contains("BALA", PageText(Main().WebBrowserMGEBF))
+                 Main().TextBoxMGEBFbn.Text = "ali"
+                 Main().ButtonMGEBFFilter.PerformClick()
+                 Assert.DoesNotContain("BALA", PageText(Main().WebBrowserMGEBF))
+                 Main().TextBoxMGEBFbn.Text = ""
+                 Main().ButtonMGEBFFilter.PerformClick()
+
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim edit = CType(f, FormMgebFavourite)
+                                     CType(edit.DataGridView1.DataSource, DataTable).Rows(0)("Payment Reference *") = "INV 2"
+                                     edit.ButtonSave.PerformClick()
+                                 End Sub)
+                 ClickElement(Main().WebBrowserMGEBF, "updatemgebfavourite1")
+                 Assert.Equal("MF-0011 : Successfully saved as Favourite.", Messages.Last())
+                 Assert.Equal("INV 2", Records("system\mo_InHouse_mgebfavourite.crt")(0)("69"))
+
+                 ClickElement(Main().WebBrowserMGEBF, "deletemgebfavourite2")
+                 Assert.Equal("Favourite successfully deleted.", Messages.Last())
+                 Assert.DoesNotContain("BALA", PageText(Main().WebBrowserMGEBF))
+                 ClickElement(Main().WebBrowserMGEBF, "checkboxselectall")
+                 ClickElement(Main().WebBrowserMGEBF, "deletemgebfavourite")
+                 Assert.Empty(Records("system\mo_InHouse_mgebfavourite.crt"))
+                 Assert.Contains("No Record Found.", PageText(Main().WebBrowserMGEBF))
+             End Sub)
+    End Sub
 End Class
