@@ -110,9 +110,9 @@ Partial Class FormBulkGiroFavourite
         '
         'DataGridViewPDMF
         '
-        Me.DataGridViewPDMF.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridViewPDMF.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewPDMF.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cpbn, Me.cpba, Me.cpamount, Me.cprbi, Me.cppd, Me.cprr, Me.cpnic, Me.cpoic, Me.cpbrn, Me.cppn})
+        Me.DataGridViewPDMF.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridViewPDMF.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewPDMF.Location = New System.Drawing.Point(3, 3)
         Me.DataGridViewPDMF.Name = "DataGridViewPDMF"

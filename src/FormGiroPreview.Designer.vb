@@ -220,9 +220,9 @@ Partial Class FormGiroPreview
         '
         Me.DataGridViewPDMCP.AllowUserToAddRows = False
         Me.DataGridViewPDMCP.AllowUserToDeleteRows = False
-        Me.DataGridViewPDMCP.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridViewPDMCP.ColumnHeadersHeightSizeMode = System.Windows.Forms.DataGridViewColumnHeadersHeightSizeMode.AutoSize
         Me.DataGridViewPDMCP.Columns.AddRange(New System.Windows.Forms.DataGridViewColumn() {Me.cpbn, Me.cpba, Me.cpamount, Me.cprbi, Me.cppd, Me.cprr, Me.cpnic, Me.cpoic, Me.cpbrn, Me.cppn})
+        Me.DataGridViewPDMCP.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
         Me.DataGridViewPDMCP.Dock = System.Windows.Forms.DockStyle.Fill
         Me.DataGridViewPDMCP.Location = New System.Drawing.Point(3, 3)
         Me.DataGridViewPDMCP.Name = "DataGridViewPDMCP"

@@ -210,6 +210,15 @@ Friend Module Harness
         Raise(grid, "OnCellEndEdit", New DataGridViewCellEventArgs(3, row.Index))
     End Sub
 
+    ''' <summary>Pastes lines of tab-separated cells into grid at row 0, column, as Ctrl+V does.</summary>
+    Public Sub Paste(grid As DataGridView, column As Integer, ParamArray lines As String())
+        Clipboard.SetText(String.Join(vbCrLf, lines))
+        ' Entering the new row of a bound grid makes Mono commit it and move on, so the cell is chosen again.
+        grid.CurrentCell = grid.Rows(0).Cells(column)
+        grid.CurrentCell = grid.Rows(0).Cells(column)
+        Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
+    End Sub
+
     ''' <summary>Records that the user accepted the terms of this version for the given methods.</summary>
     Public Sub AcceptTerms(user As String, ParamArray methods As String())
         Dim vi = FileVersionInfo.GetVersionInfo(GetType(FormMain).Assembly.Location)

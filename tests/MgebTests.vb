@@ -11,13 +11,9 @@ Public Class MgebTests
         Return dir
     End Function
 
-    ''' <summary>Pastes tab-separated in-house rows (from Template Name, the first column shown) at the first row, as Ctrl+V does.</summary>
+    ''' <summary>Pastes in-house rows of "name|amount" from Template Name, the first column shown.</summary>
     Private Shared Sub Paste(ParamArray rows As String())
-        Clipboard.SetText(String.Join(vbCrLf, rows.Select(Function(r) "TPL" & vbTab & "1234567890" & vbTab & "MYR" & vbTab & r.Split("|"c)(1) & vbTab & Now.ToString("ddMMyyyy") & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "1122334455" & vbTab & r.Split("|"c)(0) & vbTab & "INV 1" & vbTab & vbTab & vbTab & vbTab & vbTab & "1")))
-        ' Entering the new row makes Mono commit it and move to the next new row, so the cell is chosen again.
-        Main().DataGridViewMDM.CurrentCell = Main().DataGridViewMDM.Rows(0).Cells(3)
-        Main().DataGridViewMDM.CurrentCell = Main().DataGridViewMDM.Rows(0).Cells(3)
-        Raise(Main().DataGridViewMDM, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
+        Harness.Paste(Main().DataGridViewMDM, 3, rows.Select(Function(r) "TPL" & vbTab & "1234567890" & vbTab & "MYR" & vbTab & r.Split("|"c)(1) & vbTab & Now.ToString("ddMMyyyy") & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "1122334455" & vbTab & r.Split("|"c)(0) & vbTab & "INV 1" & vbTab & vbTab & vbTab & vbTab & vbTab & "1").ToArray())
     End Sub
 
     Private Shared Function Table() As DataTable

@@ -102,4 +102,36 @@ Public Class OperationTests
                  Assert.Equal({"blank", "BALA - 222 - 100002322 - AFFIN BANK"}, Main().ComboBoxPDMFavourite.Items.Cast(Of String))
              End Sub)
     End Sub
+    <Fact>
+    Public Sub GiroFavouritesArePastedInBulkWithBankIdsLookedUp()
+        OnUI(Sub()
+                 LoginAs("ann", "ann12345", "All")
+                 Press(Main().LabelMF)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim bulk = CType(f, FormBulkGiroFavourite)
+                                     bulk.ButtonPDMFgrbi.PerformClick()
+                                     Paste(bulk.DataGridViewPDMF, 0, "ALI" & vbTab & "111" & vbTab & "10" & vbTab & "100002322" & vbTab & "SALARY" & vbTab & "DEC",
+                                           "BALA" & vbTab & "222" & vbTab & "20.5" & vbTab & "100002089" & vbTab & "SALARY" & vbTab & "DEC")
+                                     bulk.ButtonPDMFpgf.PerformClick()
+                                 End Sub)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim banks = CType(f, FormGiroBankID)
+                                     Raise(banks, "OnActivated", EventArgs.Empty)
+                                     banks.TextBox1.Text = "amb"
+                                     Assert.Equal({"AMBANK"}, banks.DataGridViewRBI.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
+                                     banks.Close()
+                                 End Sub)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormBulkGiroFPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.Equal("GIRO Validation PASSED", preview.Label1.Text)
+                                     preview.ButtonPDMCPgenerate.PerformClick()
+                                 End Sub)
+                 ClickElement(Main().WebBrowserMF, "addfavouriteinbulk")
+                 Assert.StartsWith("BGFP-0034", Messages.Last())
+                 Assert.Equal({"20.50", "100002089 - AMBANK"}, {Records("system\ann_favourite.crt")(1)("TextBoxMFamount"), Records("system\ann_favourite.crt")(1)("ComboBoxMFrbi")})
+                 Main().ButtonMFfilter.PerformClick()
+                 Assert.Contains("BALA", PageText(Main().WebBrowserMF))
+             End Sub)
+    End Sub
 End Class
