@@ -142,7 +142,7 @@ Partial Class FormBulkMgebFavourite
         '
         'DataGridViewMDM
         '
-        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.AllCells
+        Me.DataGridViewMDM.AutoSizeColumnsMode = System.Windows.Forms.DataGridViewAutoSizeColumnsMode.None
         Me.DataGridViewMDM.BackgroundColor = System.Drawing.Color.LightSteelBlue
         DataGridViewCellStyle1.Alignment = System.Windows.Forms.DataGridViewContentAlignment.MiddleCenter
         DataGridViewCellStyle1.BackColor = System.Drawing.SystemColors.Control

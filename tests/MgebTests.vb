@@ -11,9 +11,14 @@ Public Class MgebTests
         Return dir
     End Function
 
-    ''' <summary>Pastes in-house rows of "name|amount" from Template Name, the first column shown.</summary>
+    ''' <summary>In-house rows of "name|amount|account" as copied from a sheet, from Template Name on.</summary>
+    Private Shared Function Lines(ParamArray rows As String()) As String()
+        Return rows.Select(Function(r) "TPL" & vbTab & "1234567890" & vbTab & "MYR" & vbTab & r.Split("|"c)(1) & vbTab & Now.ToString("ddMMyyyy") & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & r.Split("|"c)(2) & vbTab & r.Split("|"c)(0) & vbTab & "INV 1" & vbTab & vbTab & vbTab & vbTab & vbTab & "1").ToArray()
+    End Function
+
+    ''' <summary>Pastes in-house rows into the data maker at Template Name, the first column shown.</summary>
     Private Shared Sub Paste(ParamArray rows As String())
-        Harness.Paste(Main().DataGridViewMDM, 3, rows.Select(Function(r) "TPL" & vbTab & "1234567890" & vbTab & "MYR" & vbTab & r.Split("|"c)(1) & vbTab & Now.ToString("ddMMyyyy") & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & vbTab & "1122334455" & vbTab & r.Split("|"c)(0) & vbTab & "INV 1" & vbTab & vbTab & vbTab & vbTab & vbTab & "1").ToArray())
+        Harness.Paste(Main().DataGridViewMDM, 3, Lines(rows))
     End Sub
 
     Private Shared Function Table() As DataTable
@@ -25,7 +30,7 @@ Public Class MgebTests
         OnUI(Sub()
                  Dim dir = StartInHouse("{CheckBoxMDMv}{CheckBoxRv}{CheckBoxRep}")
                  Main().TextBoxMGEBPayment.Text = "SALARY"
-                 Paste("ALI|100.5", "BALA|20.00")
+                 Paste("ALI|100.5|1122334455", "BALA|20.00|2233445566")
                  Assert.Equal(2, Table().Rows.Count)
                  Dialogs.Enqueue(Sub(f)
                                      Dim preview = CType(f, FormMgebPreview)
@@ -75,7 +80,7 @@ Public Class MgebTests
     Public Sub TickedRowsBecomeFavouritesThatAreListedFilledEditedAndDeleted()
         OnUI(Sub()
                  StartInHouse("{CheckBoxMDMv}{CheckBoxMFMv}{CheckBoxMFMae}{CheckBoxMFae}")
-                 Paste("ALI|100.50", "BALA|20.00")
+                 Paste("ALI|100.50|1122334455", "BALA|20.00|2233445566")
                  Dialogs.Enqueue(Sub(f) CType(f, FormMgebPreview).ButtonMDMCancel.PerformClick())
                  Main().ButtonMDMpreview.PerformClick()
                  For Each row In Main().DataGridViewMDM.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow)
@@ -83,7 +88,7 @@ Public Class MgebTests
                  Next
                  Main().ButtonMDMAddFavourite.PerformClick()
                  Assert.Equal("OP-0034 : All the non-duplicated lines added as favourite.", Messages.Last())
-                 Assert.Equal({"690010001234567890ALI1122334455", "690010001234567890BALA1122334455"}, Records("system\mo_InHouse_mgebfavourite.crt").Select(Function(r) r("id")))
+                 Assert.Equal({"690010001234567890ALI1122334455", "690010001234567890BALA2233445566"}, Records("system\mo_InHouse_mgebfavourite.crt").Select(Function(r) r("id")))
 
                  Dim grid = Main().DataGridViewMDM
                  grid.CurrentCell = grid.Rows(1).Cells("mdmfavourite")
@@ -116,6 +121,32 @@ Public Class MgebTests
                  ClickElement(Main().WebBrowserMGEBF, "deletemgebfavourite")
                  Assert.Empty(Records("system\mo_InHouse_mgebfavourite.crt"))
                  Assert.Contains("No Record Found.", PageText(Main().WebBrowserMGEBF))
+             End Sub)
+    End Sub
+    <Fact>
+    Public Sub FavouritesArePastedInBulk()
+        OnUI(Sub()
+                 StartInHouse("{CheckBoxMDMv}{CheckBoxMFMv}{CheckBoxMFMae}{CheckBoxMFae}")
+                 Press(Main().LabelMgebF)
+                 Main().ComboBoxMGEBFPaymentType.SelectedIndex = 1
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim bulk = CType(f, FormBulkMgebFavourite)
+                                     Raise(bulk, "OnActivated", EventArgs.Empty)
+                                     Harness.Paste(bulk.DataGridViewMDM, 1, Lines("ALI|100|1122334455", "BALA|20.5|2233445566"))
+                                     Raise(bulk.Timer1, "OnTick", EventArgs.Empty)
+                                     bulk.ButtonMDMFpreview.PerformClick()
+                                 End Sub)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormBulkMgebPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.True("MGeB Validation PASSED" = preview.Label1.Text, preview.TextBoxError.Text)
+                                     preview.ButtonPDMCPgenerate.PerformClick()
+                                 End Sub)
+                 ClickElement(Main().WebBrowserMGEBF, "addmgebfavouriteinbulk")
+                 Assert.StartsWith("OP-0034", Messages.Last())
+                 Assert.Equal({"100.00", "20.50"}, Records("system\mo_InHouse_mgebfavourite.crt").Select(Function(r) r("6")))
+                 Main().ButtonMGEBFFilter.PerformClick()
+                 Assert.Contains("BALA", PageText(Main().WebBrowserMGEBF))
              End Sub)
     End Sub
 End Class
