@@ -155,4 +155,32 @@ Public Class GiroTests
                  Assert.Equal({"7", "100.50"}, Records(batch).Select(Function(r) r("Amount")))
              End Sub)
     End Sub
+    <Fact>
+    Public Sub PastedRowsArePreviewedAndGenerated()
+        OnUI(Sub()
+                 Dim dir = StartGiro()
+                 Press(Main().LabelPDMCP)
+                 Main().TextBoxPDMCPrrp.Text = "PAYROLL"
+                 Paste(Main().DataGridViewPDMCP, 0, "ALI" & vbTab & "1122334455" & vbTab & "100.50" & vbTab & "100002322" & vbTab & "INVOICE 42" & vbTab & "REF ALI",
+                       "BALA" & vbTab & "2233445566" & vbTab & "20.00" & vbTab & "100002089" & vbTab & "INVOICE 43" & vbTab & "REF BALA")
+                 Assert.Equal("120.50", Main().TextBoxPDMCPtotal.Text)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormGiroPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.True("GIRO Validation PASSED" = preview.Label1.Text, preview.TextBoxError.Text)
+                                     Files.Enqueue(dir & "cp.mzh")
+                                     preview.ButtonPDMCPgenerate.PerformClick()
+                                 End Sub)
+                 Main().ButtonPDMCPpgf.PerformClick()
+                 Assert.Equal("OP-0032 : File converted successfully and saved as " & dir & "cp.mzh", Messages.Last())
+                 Assert.Equal(1, Main().DataGridViewPDMCP.Rows.Count)
+                 Dim archive = Directory.GetFiles(dir & "data", "*_*-gina.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
+                 Assert.Equal({"BALA", "ALI"}, Records(archive).Select(Function(r) r("Beneficiary Name")))  ' by receiving bank
+
+                 Press(Main().LabelPFV)
+                 Files.Enqueue(dir & "cp.mzh")
+                 Main().ButtonPFVBrowse.PerformClick()
+                 Assert.Contains("AMBANK", PageText(Main().WebBrowserPFV))
+             End Sub)
+    End Sub
 End Class

@@ -139,4 +139,26 @@ Public Class JompayTests
                  Assert.Empty(Records("system\jo_jfavourite.crt"))
              End Sub)
     End Sub
+    <Fact>
+    Public Sub PastedRowsArePreviewedAndGenerated()
+        OnUI(Sub()
+                 Dim dir = StartJompay()
+                 Press(Main().LabelJDMCP)
+                 Main().TextBoxJDMCPrrp.Text = "BILLS"
+                 Paste(Main().DataGridViewJDMCP, 0, "4002" & vbTab & "POWER" & vbTab & "55.10" & vbTab & "ACC123", "4002" & vbTab & "POWER" & vbTab & "9.90" & vbTab & "ACC456" & vbTab & "FLAT 2")
+                 Assert.Equal("65.00", Main().TextBoxJDMCPtotal.Text)
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormJompayPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.True(Not preview.TextBoxError.Visible, preview.TextBoxError.Text)
+                                     Files.Enqueue(dir & "cp.mzh")
+                                     preview.ButtonJDMCPgenerate.PerformClick()
+                                 End Sub)
+                 Main().ButtonJDMCPpreview.PerformClick()
+                 Assert.StartsWith("OP-0032", Messages.Last())
+                 Assert.Contains("T|4002|ACC456|FLAT 2|MYR|9.90|", fr.ReadFile(dir & "cp.mzh")(1))
+                 Dim archive = Directory.GetFiles(dir & "datajom", "*_*-jo.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
+                 Assert.Equal({"ACC123", "ACC456"}, Records(archive).Select(Function(r) r("Recipient Reference No")))
+             End Sub)
+    End Sub
 End Class
