@@ -23,4 +23,16 @@ Public Class LoginTests
                  Assert.Equal("MAIN-0003 : Duplicate Login. Please log out from another computer.", Messages.Last())
              End Sub)
     End Sub
+    <Fact>
+    Public Sub ProfileOfAnotherAccountIsRefusedAtInitialisation()
+        OnUI(Sub()
+                 Dim dir = Fresh()
+                 Dim before = File.ReadAllBytes(dir & "system/fixed.crt")
+                 fw.InsertRecord(dir & "other.crt", New Dictionary(Of String, String) From {{"Type", "Fixed Values"}, {"Debit Account", "999"}, {"Client ID", "1"}})
+                 Files.Enqueue(dir & "other.crt")
+                 Forms.FormMain.Button2.PerformClick()
+                 Assert.Equal("MAIN-0004 : Invalid file.", Messages.Last())
+                 Assert.Equal(before, File.ReadAllBytes(dir & "system/fixed.crt"))
+             End Sub)
+    End Sub
 End Class
