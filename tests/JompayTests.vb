@@ -11,6 +11,14 @@ Public Class JompayTests
         Return dir
     End Function
 
+    ''' <summary>A user who keeps JomPAY favourites, on the Manage Favourite Biller page.</summary>
+    Private Shared Sub StartFavourites()
+        Fresh("jo", "jo123456", "Biller")
+        SeedRole("Biller", "{CheckBoxJFv}{CheckBoxJFae}")
+        Login("jo", "jo123456")
+        Press(Main().LabelJF)
+    End Sub
+
     <Fact>
     Public Sub BatchIsSavedReportedGeneratedAndViewed()
         OnUI(Sub()
@@ -105,13 +113,29 @@ Public Class JompayTests
                  Assert.Contains("bills.mzh", PageText(Main().WebBrowserEJF))
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub FavouriteIsSavedAndOffered()
+        OnUI(Sub()
+                 StartFavourites()
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim fav = CType(f, FormJFavourite)
+                                     fav.TextBoxJFbc.Text = "4002"
+                                     fav.TextBoxJFbn.Text = "POWER"
+                                     fav.TextBoxJFrrn.Text = "ACC123"
+                                     fav.ButtonSave.PerformClick()
+                                     If fav.Visible Then fav.Close()
+                                 End Sub)
+                 ClickElement(Main().WebBrowserJF, "addjfavourite")
+                 Assert.Contains("4002 - POWER - ACC123", Main().ComboBoxJDMFavourite.Items.Cast(Of String))
+                 Assert.Contains("ACC123", PageText(Main().WebBrowserJF))
+             End Sub)
+    End Sub
+
     <Fact>
     Public Sub FavouritesArePastedInBulkAndDeleted()
         OnUI(Sub()
-                 Fresh("jo", "jo123456", "Biller")
-                 SeedRole("Biller", "{CheckBoxJFv}{CheckBoxJFae}")
-                 Login("jo", "jo123456")
-                 Press(Main().LabelJF)
+                 StartFavourites()
                  Dialogs.Enqueue(Sub(f)
                                      Dim bulk = CType(f, FormBulkJompayFavourite)
                                      Paste(bulk.DataGridViewJDMF, 0, "4002" & vbTab & "POWER" & vbTab & "10" & vbTab & "ACC1", "4002" & vbTab & "POWER" & vbTab & "20" & vbTab & "ACC2")

@@ -149,4 +149,22 @@ Public Class MgebTests
                  Assert.Contains("BALA", PageText(Main().WebBrowserMGEBF))
              End Sub)
     End Sub
+
+    <Fact>
+    Public Sub PaymentTypeBuildsItsGridAndListsOpen()
+        OnUI(Sub()
+                 Fresh("mo", "mo123456", "Mgeb")
+                 SeedRole("Mgeb", "{CheckBoxMDMv}")
+                 Seed("system\options.crt", {"Field", "GiroSwiftList", "100002322", "AFFIN BANK;AFFIN;PHBMMYKL"})
+                 Login("mo", "mo123456")
+                 Press(Main().LabelMgebDM)
+                 Main().ComboBoxMGEBPaymentType.SelectedIndex = 0
+                 Assert.True(Main().DataGridViewMDM.Columns.Count > 20, Main().DataGridViewMDM.Columns.Count.ToString)
+                 Main().ButtonMGEBlist1.PerformClick()
+                 Dim listing = Forms.FormMgebGiroBankListing
+                 Assert.True(listing.Visible)
+                 Raise(listing, "OnActivated", EventArgs.Empty)
+                 Assert.Contains("PHBMMYKL", AllControls(listing).OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) CStr(c.Value)))
+             End Sub)
+    End Sub
 End Class

@@ -39,43 +39,4 @@ Public Class MoreJobsTests
                  Assert.True(Forms.FormMain.PanelLogin.Visible)
              End Sub)
     End Sub
-
-    <Fact>
-    Public Sub JompayFavouriteIsSavedAndOffered()
-        OnUI(Sub()
-                 Fresh("jo", "jo123456", "Biller")
-                 SeedRole("Biller", "{CheckBoxJFv}{CheckBoxJFae}")
-                 Login("jo", "jo123456")
-                 Press(Main().LabelJF)
-                 Dialogs.Enqueue(Sub(f)
-                                     Dim fav = CType(f, FormJFavourite)
-                                     fav.TextBoxJFbc.Text = "4002"
-                                     fav.TextBoxJFbn.Text = "POWER"
-                                     fav.TextBoxJFrrn.Text = "ACC123"
-                                     fav.ButtonSave.PerformClick()
-                                     If fav.Visible Then fav.Close()
-                                 End Sub)
-                 ClickElement(Main().WebBrowserJF, "addjfavourite")
-                 Assert.Contains("4002 - POWER - ACC123", Main().ComboBoxJDMFavourite.Items.Cast(Of String))
-                 Assert.Contains("ACC123", PageText(Main().WebBrowserJF))
-             End Sub)
-    End Sub
-
-    <Fact>
-    Public Sub MgebPaymentTypeBuildsItsGridAndListsOpen()
-        OnUI(Sub()
-                 Fresh("mo", "mo123456", "Mgeb")
-                 SeedRole("Mgeb", "{CheckBoxMDMv}")
-                 Seed("system\options.crt", {"Field", "GiroSwiftList", "100002322", "AFFIN BANK;AFFIN;PHBMMYKL"})
-                 Login("mo", "mo123456")
-                 Press(Main().LabelMgebDM)
-                 Main().ComboBoxMGEBPaymentType.SelectedIndex = 0
-                 Assert.True(Main().DataGridViewMDM.Columns.Count > 20, Main().DataGridViewMDM.Columns.Count.ToString)
-                 Main().ButtonMGEBlist1.PerformClick()
-                 Dim listing = Forms.FormMgebGiroBankListing
-                 Assert.True(listing.Visible)
-                 Raise(listing, "OnActivated", EventArgs.Empty)
-                 Assert.Contains("PHBMMYKL", AllControls(listing).OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) CStr(c.Value)))
-             End Sub)
-    End Sub
 End Class
