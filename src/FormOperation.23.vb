@@ -244,10 +244,16 @@ Partial Public Class FormOperation
         logout()
     End Sub
 
-    ''' <summary>The user's favourites are offered from the start (under Mono only once shown).</summary>
+    ''' <summary>
+    ''' The user's favourites are offered from the start (under Mono only once shown). Mono makes a
+    ''' browser's window before its panel has one and moves it into the panel only if it is shown
+    ''' with the panel; the File Status page starts hidden on the home page, so it is moved here.
+    ''' </summary>
     Private Sub FormOperation_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         LoadGridFavourite()
         LoadGridJFavourite()
+        WebBrowserMD.Parent = Nothing
+        WebBrowserMD.Parent = PanelMD
     End Sub
 
     Private Sub FormOperation_Activated(sender As Object, e As EventArgs) Handles Me.Activated
