@@ -151,6 +151,25 @@ Public Class MgebTests
     End Sub
 
     <Fact>
+    Public Sub PreviewNamesTheFieldsThatBreakTheRules()
+        OnUI(Sub()
+                 StartInHouse("{CheckBoxMDMv}")
+                 Paste("ALI|100.50|1122334455")
+                 Table().Rows(0)("Remittance Currency *") = "myr"
+                 Table().Rows(0)("Beneficiary Account No *") = "11223344556677"
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormMgebPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.Equal("MGeB Validation FAILED", preview.Label2.Text)
+                                     Assert.Contains("Remittance Currency is invalid. Please enter in Capital Letter", preview.TextBoxError.Text)
+                                     Assert.Contains("Beneficiary Account No must not exceed 10 characters.", preview.TextBoxError.Text)
+                                     preview.ButtonMDMCancel.PerformClick()
+                                 End Sub)
+                 Main().ButtonMDMpreview.PerformClick()
+             End Sub)
+    End Sub
+
+    <Fact>
     Public Sub PaymentTypeBuildsItsGridAndListsOpen()
         OnUI(Sub()
                  Fresh("mo", "mo123456", "Mgeb")
