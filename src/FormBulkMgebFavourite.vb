@@ -60,6 +60,12 @@ Public Class FormBulkMgebFavourite
         Next
     End Sub
 
+    ' Mono adds the new row of this bound grid to its table as soon as it is clicked and moves to
+    ' column 0 of the next new row; the clicked cell is chosen again (as in FormOperation's grid).
+    Private Sub DataGridViewMDM_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridViewMDM.CellMouseDown
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso DataGridViewMDM.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then DataGridViewMDM.CurrentCell = DataGridViewMDM.Rows(e.RowIndex).Cells(e.ColumnIndex)
+    End Sub
+
     Private Sub DataGridViewMDM_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewMDM.KeyDown
         Dim yV As Integer = DataGridViewMDM.CurrentCellAddress.Y
         Dim xV As Integer = DataGridViewMDM.CurrentCellAddress.X

@@ -270,4 +270,13 @@ Partial Public Class FormOperation
         End If
     End Sub
 
+    ''' <summary>
+    ''' Mono adds the new row of the bound MGeB grid to its table as soon as it is clicked and moves
+    ''' to column 0 of the next new row; the clicked cell, now in a row of the table, is chosen
+    ''' again, where typing and pasting are meant to go.
+    ''' </summary>
+    Private Sub DataGridViewMDM_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridViewMDM.CellMouseDown
+        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso DataGridViewMDM.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then DataGridViewMDM.CurrentCell = DataGridViewMDM.Rows(e.RowIndex).Cells(e.ColumnIndex)
+    End Sub
+
 End Class
