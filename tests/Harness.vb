@@ -213,9 +213,9 @@ Friend Module Harness
     ''' <summary>Pastes lines of tab-separated cells into grid at row 0, column, as Ctrl+V does.</summary>
     Public Sub Paste(grid As DataGridView, column As Integer, ParamArray lines As String())
         Clipboard.SetText(String.Join(vbCrLf, lines))
-        ' Entering the new row of a bound grid makes Mono commit it and move on, so the cell is chosen again.
+        ' A click: the cell becomes current, then the grid gets the mouse down.
         grid.CurrentCell = grid.Rows(0).Cells(column)
-        grid.CurrentCell = grid.Rows(0).Cells(column)
+        Raise(grid, "OnCellMouseDown", New DataGridViewCellMouseEventArgs(column, 0, 0, 0, New MouseEventArgs(MouseButtons.Left, 1, 0, 0, 0)))
         Raise(grid, "OnKeyDown", New KeyEventArgs(Keys.Control Or Keys.V))
     End Sub
 
