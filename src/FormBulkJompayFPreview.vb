@@ -46,7 +46,7 @@ Public Class FormBulkJompayFPreview
                     DataGridViewJDMF.Rows(c - 1).Cells(0).Style.BackColor = Color.Red
                 End If
 
-                If Mod10(Trim("0")) = False Then
+                If Mod10(Trim(r(0))) = False Then
                     data = data & "Line " & c & ": Biller Code | Biller Code is invalid."
                     DataGridViewJDMF.Rows(c - 1).Cells(0).Style.BackColor = Color.Red
                 End If

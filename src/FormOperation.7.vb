@@ -81,10 +81,16 @@ Partial Public Class FormOperation
             If ContainsDic(_rlog.Keys, "title") Then
                 TextBoxPDMtitle.Text = _rlog("title")
             End If
+            If ContainsDic(_rlog.Keys, "Recipient Reference for Payer") Then
+                TextBoxPDMrrp.Text = _rlog("Recipient Reference for Payer")
+            End If
+            If ContainsDic(_rlog.Keys, "Other Payment Details for Payer") Then
+                TextBoxPDMopd.Text = _rlog("Other Payment Details for Payer")
+            End If
 
 
-            ' Every key except title is read without a check, so each record must contain all of
-            ' these keys.
+            ' Every key except title and the two payer fields is read without a check, so each
+            ' record must contain all of these keys.
             DataGridViewPDM.Rows(_line).Cells("bn").Value = _rlog("Beneficiary Name")
             DataGridViewPDM.Rows(_line).Cells("ba").Value = _rlog("Beneficiary Account")
             DataGridViewPDM.Rows(_line).Cells("amount").Value = _rlog("Amount")

@@ -47,6 +47,7 @@ Public Class GiroTests
         OnUI(Sub()
                  Dim dir = StartGiro()
                  Main().TextBoxPDMrrp.Text = "PAYROLL"
+                 Main().TextBoxPDMopd.Text = "JUNE"
                  TypeBeneficiary("ALI", "100.50")
                  TypeBeneficiary("BALA", "20")
                  Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single()
@@ -57,7 +58,7 @@ Public Class GiroTests
                  Assert.Contains("Pending", PageText(Main().WebBrowserMD))
 
                  Press(Main().LabelPDM)
-                 Main().TextBoxPDMrrp.Text = "PAYROLL"
+                 Assert.Equal({"PAYROLL", "JUNE"}, {Main().TextBoxPDMrrp.Text, Main().TextBoxPDMopd.Text})
                  Files.Enqueue(dir & "out.mzh")
                  Main().ButtonPDMgenerate.PerformClick()
                  Assert.StartsWith("OP-0032 : File converted successfully", Messages.Last())
