@@ -12,9 +12,9 @@ Public Class FormMgebGiroBankListing
             options_row(1) = options_girob(idx).participating_bank
             options_row(2) = options_girob(idx).bank_abbreviation
             options_row(3) = options_girob(idx).bic_code1
-            For i As Integer = 0 To 5
+            For i As Integer = 0 To 3
                 ' Blank any missing value so the ToUpper and Contains calls below never meet
-                ' Nothing.
+                ' Nothing. Only the grid's four columns: Mono throws on a value past them.
                 If options_row(i) Is Nothing Then options_row(i) = ""
             Next
 

@@ -373,6 +373,8 @@ Partial Public Class FormOperation
                 rowindex -= 1
             End If
 
+            ' Mono keeps the old cell selected too (MultiSelect is False), and SelectedCells(0) with it.
+            DataGridViewJDM.ClearSelection()
             DataGridViewJDM.Rows(rowindex).Cells(colindex).Selected = True
             TextBoxJDMrecord.Text = "Record " & rowindex + 1
 
@@ -408,6 +410,8 @@ Partial Public Class FormOperation
                 rowindex += 1
             End If
 
+            ' Mono keeps the old cell selected too (MultiSelect is False), and SelectedCells(0) with it.
+            DataGridViewJDM.ClearSelection()
             DataGridViewJDM.Rows(rowindex).Cells(colindex).Selected = True
             TextBoxJDMrecord.Text = "Record " & rowindex + 1
 

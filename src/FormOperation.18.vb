@@ -212,6 +212,8 @@ Partial Public Class FormOperation
     End Sub
 
     Private Sub DataGridViewJDM_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DataGridViewJDM.UserDeletedRow
+        ' As for the GIRO grid: Mono raises this also inside Rows.Clear as a draft is loaded.
+        If Not DataGridViewJDM.ContainsFocus Then Exit Sub
         JDMsavefile()
     End Sub
 

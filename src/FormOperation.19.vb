@@ -396,6 +396,9 @@ Partial Public Class FormOperation
         ' The grid is unbound before the table is replaced, so it never shows the old table's
         ' columns against the new one.
         DataGridViewMDM.DataSource = Nothing
+        ' Mono still counts the new row entered in the old table as being added, and binds the next
+        ' table with no new row; cancelling on the unbound grid's new row ends that.
+        DataGridViewMDM.CancelEdit()
         Application.DoEvents()
         MDMdt = New DataTable
 

@@ -415,7 +415,9 @@ Partial Public Class FormOperation
         Next
 
         For Each row As DataGridViewRow In DataGridViewMDM.Rows
-            If row.IsNewRow Then Continue For
+            ' Mono can leave a grid row behind whose new table row it cancelled (a click on the new
+            ' row, as the favourite column takes); it has no table row to write to.
+            If row.IsNewRow OrElse row.DataBoundItem Is Nothing Then Continue For
             row.Cells(2).Value = "69001000"
             If column_exchange > 0 Then
                 If IsDBNull(row.Cells(column_exchange).Value) Then

@@ -502,9 +502,10 @@ Partial Public Class FormOperation
 
     ''' <summary>
     ''' Rows(0) being the new-row placeholder means the grid holds no data rows, so preview is
-    ''' disabled. An empty Rows collection throws and is ignored.
+    ''' disabled. An empty Rows collection throws and is ignored. Mono raises no RowsAdded for the
+    ''' rows its table adds (typed or filled from a favourite), only UserAddedRow.
     ''' </summary>
-    Private Sub DataGridViewMDM_RowsAdded(sender As Object, e As System.Windows.Forms.DataGridViewRowsAddedEventArgs) Handles DataGridViewMDM.RowsAdded
+    Private Sub DataGridViewMDM_RowsAdded(sender As Object, e As System.EventArgs) Handles DataGridViewMDM.RowsAdded, DataGridViewMDM.UserAddedRow
         Try
             If DataGridViewMDM.Rows(0).IsNewRow Then
                 ButtonMDMpreview.Enabled = False

@@ -245,6 +245,15 @@ Partial Public Class FormOperation
     End Sub
 
     ''' <summary>
+    ''' The login screen, the application's main form, is only hidden while this window is open; closing
+    ''' this window other than by logout (which shows the login screen first) closes it too, which ends
+    ''' the program.
+    ''' </summary>
+    Private Sub FormOperation_FormClosed(sender As Object, e As FormClosedEventArgs) Handles Me.FormClosed
+        If Not FormMain.Visible Then FormMain.Close()
+    End Sub
+
+    ''' <summary>
     ''' The user's favourites are offered from the start (under Mono only once shown). Mono makes a
     ''' browser's window before its panel has one and moves it into the panel only if it is shown
     ''' with the panel; the File Status page starts hidden on the home page, so it is moved here.
@@ -271,12 +280,35 @@ Partial Public Class FormOperation
     End Sub
 
     ''' <summary>
-    ''' Mono adds the new row of the bound MGeB grid to its table as soon as it is clicked and moves
-    ''' to column 0 of the next new row; the clicked cell, now in a row of the table, is chosen
-    ''' again, where typing and pasting are meant to go.
+    ''' Mono adds the new row of the bound MGeB grid to its table as soon as it is clicked, and on an
+    ''' empty table a second one, and moves to column 0 of the next new row; the clicked cell, now in
+    ''' a row of the table, is chosen again, where typing and pasting are meant to go, and the second,
+    ''' empty row goes. Mono still shows a grid row without a table row below them.
     ''' </summary>
     Private Sub DataGridViewMDM_CellMouseDown(sender As Object, e As DataGridViewCellMouseEventArgs) Handles DataGridViewMDM.CellMouseDown
-        If e.RowIndex >= 0 AndAlso e.ColumnIndex >= 0 AndAlso DataGridViewMDM.CurrentCellAddress <> New Point(e.ColumnIndex, e.RowIndex) Then DataGridViewMDM.CurrentCell = DataGridViewMDM.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If e.RowIndex < 0 OrElse e.ColumnIndex < 0 OrElse DataGridViewMDM.CurrentCellAddress = New Point(e.ColumnIndex, e.RowIndex) Then Exit Sub
+        DataGridViewMDM.CurrentCell = DataGridViewMDM.Rows(e.RowIndex).Cells(e.ColumnIndex)
+        If MDMdt.Rows.Count = e.RowIndex + 2 AndAlso MDMdt.Rows(e.RowIndex + 1).ItemArray.All(AddressOf IsDBNull) Then MDMdt.Rows(e.RowIndex + 1).Delete()
+    End Sub
+
+    ''' <summary>
+    ''' Mono begins the EditOnEnter edit of the GIRO and JomPAY grids on any cell made current, also
+    ''' in a grid without focus (bound at the first show, rows loaded from a draft); Windows begins it
+    ''' only in a focused grid, and ends it when the grid loses focus, as Mono does. Such an edit
+    ''' ended later inside the next Rows.Clear, after the value date had changed or the draft was
+    ''' generated, and CellEndEdit saved the grid again under that date (and at login, empty drafts).
+    ''' </summary>
+    Private Sub DataMakerGrid_CellBeginEdit(sender As Object, e As DataGridViewCellCancelEventArgs) Handles DataGridViewPDM.CellBeginEdit, DataGridViewJDM.CellBeginEdit
+        e.Cancel = Not CType(sender, DataGridView).ContainsFocus
+    End Sub
+
+    ''' <summary>
+    ''' Mono commits a ticked check box cell as True or False, not as its column's TrueValue or
+    ''' FalseValue ("1", "0") that Windows commits and that the tick checks compare with.
+    ''' </summary>
+    Private Sub TickGrid_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewPDM.CellValueChanged, DataGridViewJDM.CellValueChanged, DataGridViewMDM.CellValueChanged
+        Dim cell = If(e.RowIndex < 0, Nothing, TryCast(CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell))
+        If cell IsNot Nothing AndAlso TypeOf cell.Value Is Boolean Then cell.Value = If(cell.Value, cell.TrueValue, cell.FalseValue)
     End Sub
 
 End Class

@@ -315,6 +315,8 @@ Partial Public Class FormOperation
 
             ' Selecting the cell moves SelectedCells(0), which PDMgrid2form and the field handlers
             ' read as the current row.
+            ' Mono keeps the old cell selected too (MultiSelect is False), and SelectedCells(0) with it.
+            DataGridViewPDM.ClearSelection()
             DataGridViewPDM.Rows(row_sel).Cells(col_sel).Selected = True
 
             TextBoxPDMrecord.Text = "Record " & (row_sel + 1)
@@ -348,6 +350,8 @@ Partial Public Class FormOperation
 
             End If
 
+            ' Mono keeps the old cell selected too (MultiSelect is False), and SelectedCells(0) with it.
+            DataGridViewPDM.ClearSelection()
             DataGridViewPDM.Rows(row_sel).Cells(col_sel).Selected = True
 
             TextBoxPDMrecord.Text = "Record " & (row_sel + 1)

@@ -88,9 +88,11 @@ Partial Public Class FormOperation
 
     ''' <summary>
     ''' The grid is saved right after a user deletes a row, so the deletion persists without a
-    ''' separate save.
+    ''' separate save. Mono raises it also when Rows.Clear leaves the new row, as a draft of another
+    ''' date is loaded; a user deletes rows only in the focused grid.
     ''' </summary>
     Private Sub DataGridViewPDM_UserDeletedRow(sender As Object, e As DataGridViewRowEventArgs) Handles DataGridViewPDM.UserDeletedRow
+        If Not DataGridViewPDM.ContainsFocus Then Exit Sub
         PDMsavefile()
     End Sub
 

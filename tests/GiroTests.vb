@@ -46,10 +46,19 @@ Public Class GiroTests
     Public Sub BatchIsSavedListedGeneratedAndViewed()
         OnUI(Sub()
                  Dim dir = StartGiro()
+                 Assert.Empty(Directory.GetFiles(dir, "*-gina.dat", SearchOption.AllDirectories))
                  Main().TextBoxPDMrrp.Text = "PAYROLL"
                  Main().TextBoxPDMopd.Text = "JUNE"
                  TypeBeneficiary("ALI", "100.50")
                  TypeBeneficiary("BALA", "20")
+                 Main().TabControl1.SelectedIndex = 1
+                 Main().ButtonPDMprev.PerformClick()
+                 Main().ButtonPDMprev.PerformClick()
+                 Main().ButtonPDMnext.PerformClick()
+                 Assert.Equal("BALA", Main().TextBoxPDMbn.Text)
+                 Main().ButtonPDMprev.PerformClick()
+                 Assert.Equal("ALI", Main().TextBoxPDMbn.Text)
+                 Main().TabControl1.SelectedIndex = 0
                  Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single()
                  Assert.Equal({"ALI", "BALA"}, Records(batch.Substring(dir.Length)).Select(Function(r) r("Beneficiary Name")))
 
@@ -85,7 +94,8 @@ Public Class GiroTests
                  For Each name In {"ALI", "BALA", "CHONG"}
                      TypeBeneficiary(name, "10")
                  Next
-                 Main().DataGridViewPDM.Rows(1).Cells("checkbox").Value = 1
+                 ClickCell(Main().DataGridViewPDM, Main().DataGridViewPDM.Columns("checkbox").Index, 1)
+                 Main().ButtonPDMRemove.Focus()
                  Main().ButtonPDMRemove.PerformClick()
                  Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
                  Assert.Equal({"ALI", "CHONG"}, Records(batch).Select(Function(r) r("Beneficiary Name")))

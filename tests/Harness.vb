@@ -210,6 +210,16 @@ Friend Module Harness
         Raise(grid, "OnCellEndEdit", New DataGridViewCellEventArgs(3, row.Index))
     End Sub
 
+    ''' <summary>Clicks a grid cell as a person does: the grid's own mouse down and up in the cell.</summary>
+    Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
+        grid.Focus()
+        Dim r = grid.GetCellDisplayRectangle(column, row, False)
+        Dim e As New MouseEventArgs(MouseButtons.Left, 1, r.X + r.Width \ 2, r.Y + r.Height \ 2, 0)
+        Raise(grid, "OnMouseDown", e)
+        Raise(grid, "OnMouseUp", e)
+        Raise(grid, "OnMouseClick", e)
+    End Sub
+
     ''' <summary>Pastes lines of tab-separated cells into grid at row 0, column, as Ctrl+V does.</summary>
     Public Sub Paste(grid As DataGridView, column As Integer, ParamArray lines As String())
         Clipboard.SetText(String.Join(vbCrLf, lines))

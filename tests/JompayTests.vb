@@ -23,9 +23,24 @@ Public Class JompayTests
     Public Sub BatchIsSavedReportedGeneratedAndViewed()
         OnUI(Sub()
                  Dim dir = StartJompay()
+                 Assert.Empty(Directory.GetFiles(dir, "*-jo.dat", SearchOption.AllDirectories))
                  TypeRow(Main().DataGridViewJDM, "jbc", "4002", "jbn", "POWER", "jamount", "55.10", "jrrn", "ACC123", "jarn", "")
+                 TypeRow(Main().DataGridViewJDM, "jbc", "4002", "jbn", "POWER", "jamount", "5.00", "jrrn", "ACC456", "jarn", "")
                  Dim batch = Directory.GetFiles(dir & "datajom", "*-jo.dat", SearchOption.AllDirectories).Single()
-                 Assert.Equal("ACC123", Records(batch.Substring(dir.Length)).Single()("Recipient Reference No"))
+                 Dim picker = Main().DateTimePickerJDMvaluedate
+                 Dim today = picker.Value
+                 picker.Focus()
+                 picker.Value = today.AddDays(7)
+                 picker.Value = today
+                 Assert.Equal(batch, Directory.GetFiles(dir & "datajom", "*.dat", SearchOption.AllDirectories).Single())
+                 Assert.Equal({"ACC123", "ACC456"}, Records(batch.Substring(dir.Length)).Select(Function(r) r("Recipient Reference No")))
+
+                 Main().TabControl2.SelectedIndex = 1
+                 Main().ButtonJDMnext.PerformClick()
+                 Assert.Equal("ACC456", Main().TextBoxJDMrrn.Text)
+                 Main().ButtonJDMprev.PerformClick()
+                 Assert.Equal("ACC123", Main().TextBoxJDMrrn.Text)
+                 Main().TabControl2.SelectedIndex = 0
 
                  Press(Main().LabelR)
                  Main().ButtonRJfilter.PerformClick()
@@ -36,6 +51,7 @@ Public Class JompayTests
                  Files.Enqueue(dir & "bills.mzh")
                  Main().ButtonJDMgenerate.PerformClick()
                  Assert.StartsWith("OP-0032", Messages.Last())
+                 Assert.False(File.Exists(batch))
                  Press(Main().LabelJFV)
                  Files.Enqueue(dir & "bills.mzh")
                  Main().ButtonJFVBrowse.PerformClick()

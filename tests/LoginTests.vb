@@ -9,6 +9,13 @@ Public Class LoginTests
                  Assert.True(Main().Visible)
                  Assert.Equal("alice", current_username)
                  Assert.True(File.Exists(root & "system/alice.pid"))
+                 Dim loginScreen = Forms.FormMain
+                 Press(Main().LabelLogout)
+                 Application.DoEvents()
+                 Assert.True(loginScreen.Visible)
+                 Login("alice", "secret123")
+                 Main().Close()
+                 Assert.True(loginScreen.IsDisposed)
              End Sub)
     End Sub
 

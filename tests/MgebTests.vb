@@ -95,6 +95,21 @@ Public Class MgebTests
                  grid.BeginEdit(True)
                  CType(grid.EditingControl, ComboBox).SelectedItem = "1234567890 - ALI - 1122334455"
                  Assert.Equal("ALI", Table().Rows(1)("Beneficiary Name *"))
+                 Main().ComboBoxMGEBPaymentType.SelectedItem = "GIRO"
+                 Main().ComboBoxMGEBPaymentType.SelectedItem = "INHOUSE"
+                 ClickCell(grid, grid.Columns("mdmfavourite").Index, grid.NewRowIndex)
+                 grid.BeginEdit(True)
+                 CType(grid.EditingControl, ComboBox).SelectedItem = "1234567890 - ALI - 1122334455"
+                 Assert.Equal({"ALI"}, Table().Rows.Cast(Of DataRow).Select(Function(r) CStr(r("Beneficiary Name *"))))
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormMgebPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     Assert.True("MGeB Validation PASSED" = preview.Label2.Text, preview.TextBoxError.Text)
+                                     preview.ButtonMDMCancel.PerformClick()
+                                 End Sub)
+                 Assert.True(Main().ButtonMDMpreview.Enabled)
+                 Main().ButtonMDMpreview.PerformClick()
+                 Assert.Empty(Dialogs)
 
                  Press(Main().LabelMgebF)
                  Main().ComboBoxMGEBFPaymentType.SelectedIndex = 1
@@ -174,7 +189,7 @@ Public Class MgebTests
         OnUI(Sub()
                  Fresh("mo", "mo123456", "Mgeb")
                  SeedRole("Mgeb", "{CheckBoxMDMv}")
-                 Seed("system\options.crt", {"Field", "GiroSwiftList", "100002322", "AFFIN BANK;AFFIN;PHBMMYKL"})
+                 Seed("system\options.crt", {"Field", "GiroSwiftList", "100002322", "AFFIN BANK;AFFIN;PHBMMYKL", "100002089", "AMBANK;AMB;ARBKMYKL"})
                  Login("mo", "mo123456")
                  Press(Main().LabelMgebDM)
                  Main().ComboBoxMGEBPaymentType.SelectedIndex = 0
@@ -184,6 +199,8 @@ Public Class MgebTests
                  Assert.True(listing.Visible)
                  Raise(listing, "OnActivated", EventArgs.Empty)
                  Assert.Contains("PHBMMYKL", AllControls(listing).OfType(Of DataGridView).Single().Rows.Cast(Of DataGridViewRow).SelectMany(Function(r) r.Cells.Cast(Of DataGridViewCell)).Select(Function(c) CStr(c.Value)))
+                 listing.TextBox1.Text = "amb"
+                 Assert.Equal({"100002089"}, listing.DataGridViewRBI.Rows.Cast(Of DataGridViewRow).Where(Function(r) Not r.IsNewRow).Select(Function(r) CStr(r.Cells(0).Value)))
              End Sub)
     End Sub
 End Class
