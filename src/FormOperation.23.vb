@@ -263,6 +263,10 @@ Partial Public Class FormOperation
         LoadGridJFavourite()
         WebBrowserMD.Parent = Nothing
         WebBrowserMD.Parent = PanelMD
+        ' Mono gives a FixedDialog window a fixed size, so the window manager does not maximize it; it
+        ' gets the screen's working area, as maximized, which the anchored fields grow into (the GIRO
+        ' form's text boxes are 0 wide at the design size).
+        If WindowState = FormWindowState.Maximized Then Bounds = Screen.FromControl(Me).WorkingArea
     End Sub
 
     Private Sub FormOperation_Activated(sender As Object, e As EventArgs) Handles Me.Activated

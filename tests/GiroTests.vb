@@ -52,6 +52,7 @@ Public Class GiroTests
                  TypeBeneficiary("ALI", "100.50")
                  TypeBeneficiary("BALA", "20")
                  Main().TabControl1.SelectedIndex = 1
+                 Assert.True(Main().TextBoxPDMbn.Width > 0)
                  Main().ButtonPDMprev.PerformClick()
                  Main().ButtonPDMprev.PerformClick()
                  Main().ButtonPDMnext.PerformClick()
