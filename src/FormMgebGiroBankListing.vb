@@ -2,6 +2,12 @@ Public Class FormMgebGiroBankListing
     Private Sub FormMgebGiroBankListing_Load(sender As Object, e As EventArgs) Handles MyBase.Load
 
     End Sub
+
+    ' Shown beside the main window, Mono's window is not made the active one, so Activated, which
+    ' fills the list, waited for a click; Windows activates a form that is shown.
+    Private Sub FormMgebGiroBankListing_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Activate()
+    End Sub
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         DataGridViewRBI.Rows.Clear()
         For Each idx In options_girob.Keys

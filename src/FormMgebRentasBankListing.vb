@@ -3,6 +3,12 @@ Public Class FormMgebRentasBankListing
 
     End Sub
 
+    ' Shown beside the main window, Mono's window is not made the active one, so Activated, which
+    ' fills the list, waited for a click; Windows activates a form that is shown.
+    Private Sub FormMgebRentasBankListing_Shown(sender As Object, e As EventArgs) Handles Me.Shown
+        Activate()
+    End Sub
+
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         ' Rebuilt on every keystroke. An empty filter shows all rows; otherwise the code or the
         ' description must contain the text, ignoring case.
