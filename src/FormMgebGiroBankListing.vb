@@ -8,6 +8,7 @@ Public Class FormMgebGiroBankListing
     Private Sub FormMgebGiroBankListing_Shown(sender As Object, e As EventArgs) Handles Me.Shown
         Activate()
     End Sub
+
     Private Sub TextBox1_TextChanged(sender As Object, e As EventArgs) Handles TextBox1.TextChanged
         DataGridViewRBI.Rows.Clear()
         For Each idx In options_girob.Keys

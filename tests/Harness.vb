@@ -210,7 +210,7 @@ Friend Module Harness
         Raise(grid, "OnCellEndEdit", New DataGridViewCellEventArgs(3, row.Index))
     End Sub
 
-    ''' <summary>Clicks a grid cell as a person does: the grid's own mouse down and up in the cell.</summary>
+    ''' <summary>Clicks a grid cell as a person does: focus, then the grid's own mouse down, up and click in the cell.</summary>
     Public Sub ClickCell(grid As DataGridView, column As Integer, row As Integer)
         grid.Focus()
         Dim r = grid.GetCellDisplayRectangle(column, row, False)
