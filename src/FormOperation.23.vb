@@ -307,12 +307,15 @@ Partial Public Class FormOperation
     End Sub
 
     ''' <summary>
-    ''' Mono commits a ticked check box cell as True or False, not as its column's TrueValue or
-    ''' FalseValue ("1", "0") that Windows commits and that the tick checks compare with.
+    ''' Mono's check box cell draws and toggles only a Boolean or CheckState value, not its column's
+    ''' TrueValue or FalseValue ("1", "0", which Windows commits), and commits a click as True or False;
+    ''' a "1" or Select All's Integer 1 is drawn unticked and a click on it gives True again.
+    ''' CheckState.Checked and Unchecked are 1 and 0, so the tick checks (= 1, = 0) read them on both,
+    ''' and both draw and toggle them.
     ''' </summary>
     Private Sub TickGrid_CellValueChanged(sender As Object, e As DataGridViewCellEventArgs) Handles DataGridViewPDM.CellValueChanged, DataGridViewJDM.CellValueChanged, DataGridViewMDM.CellValueChanged
         Dim cell = If(e.RowIndex < 0, Nothing, TryCast(CType(sender, DataGridView).Rows(e.RowIndex).Cells(e.ColumnIndex), DataGridViewCheckBoxCell))
-        If cell IsNot Nothing AndAlso TypeOf cell.Value Is Boolean Then cell.Value = If(cell.Value, cell.TrueValue, cell.FalseValue)
+        If cell IsNot Nothing AndAlso (TypeOf cell.Value Is Boolean OrElse TypeOf cell.Value Is Integer) Then cell.Value = If(CBool(cell.Value), CheckState.Checked, CheckState.Unchecked)
     End Sub
 
 End Class

@@ -95,14 +95,19 @@ Public Class GiroTests
                  For Each name In {"ALI", "BALA", "CHONG"}
                      TypeBeneficiary(name, "10")
                  Next
-                 ClickCell(Main().DataGridViewPDM, Main().DataGridViewPDM.Columns("checkbox").Index, 1)
+                 Dim tick = Main().DataGridViewPDM.Columns("checkbox").Index
+                 ClickCell(Main().DataGridViewPDM, tick, 0)
+                 ClickCell(Main().DataGridViewPDM, tick, 0)
+                 ClickCell(Main().DataGridViewPDM, tick, 1)
                  Main().ButtonPDMRemove.Focus()
                  Main().ButtonPDMRemove.PerformClick()
                  Dim batch = Directory.GetFiles(dir & "data", "*-gina.dat", SearchOption.AllDirectories).Single().Substring(dir.Length)
                  Assert.Equal({"ALI", "CHONG"}, Records(batch).Select(Function(r) r("Beneficiary Name")))
                  Press(Main().CheckBoxPDMSelectAll)
+                 ClickCell(Main().DataGridViewPDM, tick, 0)
+                 Main().ButtonPDMRemove.Focus()
                  Main().ButtonPDMRemove.PerformClick()
-                 Assert.Empty(Records(batch))
+                 Assert.Equal({"ALI"}, Records(batch).Select(Function(r) r("Beneficiary Name")))
              End Sub)
     End Sub
 
