@@ -167,10 +167,6 @@ Public Class FormBulkGiroFPreview
         Dim contains_nic = False
         Dim contains_oic = False
 
-        ' The grid on the default FormBulkGiroFavourite instance is cleared before any check, so
-        ' it stays empty even when validation below stops the save.
-        FormBulkGiroFavourite.DataGridViewPDMF.Rows.Clear()
-
         If DataGridViewPDMF.Rows.Count = 0 Then
             log = "BGFP-0020 : Blank form."
             logUAL()
@@ -234,7 +230,13 @@ Public Class FormBulkGiroFPreview
                 End If
             End If
 
-            If String.IsNullOrEmpty(Trim(dgvrows.Cells("cprbi").Value)) Then
+            Dim rbi_found = False
+            For Each key0 As String In options_rbi.Keys
+                If ("|" & options_rbi(key0)).Contains("|" & dgvrows.Cells("cprbi").Value & " - ") Then
+                    rbi_found = True
+                End If
+            Next
+            If String.IsNullOrEmpty(Trim(dgvrows.Cells("cprbi").Value)) Or Not rbi_found Then
                 If Not contains_rbi Then
                     log = "BGFP-0024 : Invalid Receiving Bank ID."
                     logUAL()
@@ -324,6 +326,9 @@ Public Class FormBulkGiroFPreview
             Exit Sub
         End If
 
+        ' The grid on the parent favourite form is cleared only once the checks above pass.
+        p.DataGridViewPDMF.Rows.Clear()
+
         ' Each user has their own favourite store file.
         Dim dbPath As String = root & "system\" & current_username & "_favourite.crt"
 
@@ -366,7 +371,7 @@ Public Class FormBulkGiroFPreview
             '--- rbi key(as code) : (display as name) ---
             Dim rbi_key = ""
             ' The full options_rbi entry is saved, not the typed ID. If several entries match, the
-            ' last one wins. If none match, an empty string is saved.
+            ' last one wins. A row whose ID matches no entry is rejected before this point.
             For Each key0 As String In options_rbi.Keys
                 If ("|" & options_rbi(key0)).Contains("|" & dgvrow.Cells("cprbi").Value & " - ") Then
                     rbi_key = options_rbi(key0)
