@@ -15,6 +15,7 @@ Public Class FormBulkGiroFavourite
         Dim columnIndex As Integer = DataGridViewPDMF.CurrentCellAddress.X
 
         Dim selectedCell As DataGridViewCell
+        If rowIndex < 0 Or columnIndex < 0 Then Exit Sub
         selectedCell = DataGridViewPDMF.Rows(rowIndex).Cells(columnIndex)
         ' While a cell is being edited, keys belong to the editor, not the grid.
         If selectedCell.IsInEditMode Then Return
@@ -55,7 +56,7 @@ Public Class FormBulkGiroFavourite
                 For Each entries As String In AllCopiedEntries
                     If entries.Trim.ToString <> "" Then
                         currCol = columnIndex
-                        Dim singleEntry = entries.Trim.Split(DelimChar)
+                        Dim singleEntry = entries.Trim(ControlChars.Lf).Split(DelimChar)
                         For Each singleData As String In singleEntry
                             ' Fields beyond the last grid column are dropped.
                             If currCol < DataGridViewPDMF.Columns.Count Then
