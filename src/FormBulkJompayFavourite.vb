@@ -61,7 +61,7 @@ Public Class FormBulkJompayFavourite
                     If row.Trim.ToString = "" Then
                     Else
                         intReCountX = intX
-                        For Each column As String In row.Trim.Split(Chr(9))
+                        For Each column As String In row.Trim(Chr(10), Chr(13)).Split(Chr(9))
                             ' Pasted columns past the grid's last column are dropped.
                             If intReCountX < DataGridViewJDMF.Columns.Count Then
                                 DataGridViewJDMF.Rows(intReCountY).Cells(intReCountX).Value = column
