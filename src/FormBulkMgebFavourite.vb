@@ -82,8 +82,8 @@ Public Class FormBulkMgebFavourite
             If ComboBoxMGEBPaymentType.SelectedIndex < 0 Then Exit Sub
             Dim errmsg As Boolean = False
             ' Splitting on carriage return leaves a line feed at the start of each following line,
-            ' which the Trim calls remove. Trim also strips tabs at both ends of a row, so blank
-            ' leading or trailing cells are dropped rather than kept as empty columns.
+            ' which the Trim calls remove. Tabs at both ends of a row are kept, so blank leading
+            ' or trailing cells stay as empty columns.
             Dim inputstring() As String = Clipboard.GetText().Split(ControlChars.Cr)
             Dim yVV = yV
             Dim xVV = xV
@@ -103,7 +103,7 @@ Public Class FormBulkMgebFavourite
                 For Each line As String In inputstring
                     If Not line.Trim().ToString = "" Then
                         xVV = xV
-                        Dim subString() As String = line.Trim().Split(ControlChars.Tab)
+                        Dim subString() As String = line.Trim(ControlChars.Cr, ControlChars.Lf).Split(ControlChars.Tab)
                         For Each subStr As String In subString
                             ' Values past the last grid column are discarded for that line.
                             If xVV < DataGridViewMDM.Columns.Count Then DataGridViewMDM.Rows(yVV).Cells(xVV).Value = subStr Else Exit For
@@ -173,7 +173,7 @@ Public Class FormBulkMgebFavourite
                 ' Column 3 is read as the currency and column 4 as the amount. JPY gets no
                 ' decimals and others get two, with no digit grouping and no leading zero, so 0.5
                 ' becomes .50. An amount that cannot be formatted is cleared to DBNull.
-                If r(3) = "JPY" Then
+                If r(3).ToString() = "JPY" Then
                     r(4) = FormatNumber(r(4), 0, TriState.False, TriState.UseDefault, TriState.False)
                 Else
                     r(4) = FormatNumber(r(4), 2, TriState.False, TriState.UseDefault, TriState.False)
