@@ -60,9 +60,13 @@ Public Class FormBulkMgebPreview
 
         For Each row As DataRow In dt.Rows
             hasvalues = False
+            err = ""
             ' Counted before the blank check, so line numbers stay aligned with grid row
             ' positions.
             lineindex = lineindex + 1
+            For Each c As DataGridViewCell In DataGridViewMDM.Rows(lineindex - 1).Cells
+                c.Style.BackColor = Color.White
+            Next
 
             For z As Integer = 0 To dt.Columns.Count - 1
                 If IsNothing(row.Item(z)) Then
@@ -374,7 +378,7 @@ Public Class FormBulkMgebPreview
                     maxTT.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxTT.dic(1).value + maxTT.dic(4).value + maxTT.dic(5).value + maxTT.dic(32).value
+                id = maxTT.dic(1).value + maxTT.dic(4).value + maxTT.dic(35).value + maxTT.dic(32).value
 
             ElseIf fileprefix = "InHouse" Then
                 For j As Integer = 1 To maxinhouse.maxfieldcount
@@ -387,7 +391,7 @@ Public Class FormBulkMgebPreview
                     maxinhouse.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxinhouse.dic(1).value + maxinhouse.dic(4).value + maxinhouse.dic(5).value + maxinhouse.dic(32).value
+                id = maxinhouse.dic(1).value + maxinhouse.dic(4).value + maxinhouse.dic(34).value + maxinhouse.dic(32).value
 
             ElseIf fileprefix = "Rentas" Then
                 For j As Integer = 1 To maxrentas.maxfieldcount
@@ -400,7 +404,7 @@ Public Class FormBulkMgebPreview
                     maxrentas.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxrentas.dic(1).value + maxrentas.dic(4).value + maxrentas.dic(5).value + maxrentas.dic(32).value
+                id = maxrentas.dic(1).value + maxrentas.dic(4).value + maxrentas.dic(41).value + maxrentas.dic(32).value
 
             ElseIf fileprefix = "Giro" Then
                 For j As Integer = 1 To maxgiro.maxfieldcount
@@ -413,7 +417,7 @@ Public Class FormBulkMgebPreview
                     maxgiro.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxgiro.dic(1).value + maxgiro.dic(4).value + maxgiro.dic(5).value + maxgiro.dic(32).value
+                id = maxgiro.dic(1).value + maxgiro.dic(4).value + maxgiro.dic(35).value + maxgiro.dic(32).value
             End If
 
             ' An empty result is treated as not found. A non-empty one is the key later passed to
