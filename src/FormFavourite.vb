@@ -160,6 +160,7 @@ Public Class FormFavourite
                 ' point.
                 MsgBox(log)
                 logUAL()
+                enc_special = ""
                 Exit Sub
             End If
 
@@ -184,6 +185,7 @@ Public Class FormFavourite
                     log = "MF-0027 : Duplicate Favourite Account."
                     MsgBox(log)
                     logUAL()
+                    enc_special = ""
                     Exit Sub
                 Else
                     oidx = fw.SeekRecord(file, "id", oid)
