@@ -50,8 +50,11 @@ Public Class FormJomTerms
 
             temp = fr.ReadFile(root & "JomPAYtc.html")
             WebBrowser1.DocumentText = temp(0)
+            ButtonAgree.Enabled = True
 
         Catch ex As Exception
+
+            ButtonAgree.Enabled = False
 
         End Try
 
