@@ -127,7 +127,9 @@ Public Class FormJompayPreview
             ' Grouping is off, so 1234.5 becomes "1234.50". This matters because the value is
             ' written between "|" separators. The record is built before the error check at the
             ' end of the loop.
-            newrecJDM.amount = FormatNumber(rowj.Cells("jamountCP").Value, 2, , , False)
+            If IsNumeric(rowj.Cells("jamountCP").Value) Then
+                newrecJDM.amount = FormatNumber(rowj.Cells("jamountCP").Value, 2, , , False)
+            End If
             newrecJDM.rrn = rowj.Cells("jrrnCP").Value
             newrecJDM.arn = rowj.Cells("jarnCP").Value
 
