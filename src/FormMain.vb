@@ -324,8 +324,13 @@ Public Class FormMain
 
                             If IO.File.Exists(fileid) Then
                                 filecheck = fw.SeekRecordKey(fileid, "Username", readDic.Item("Username"))
-                                ' replace record
-                                fw.UpdateRecord(fileid, filecheck, readDic)
+                                If filecheck = "" Then
+                                    ' create record
+                                    fw.InsertRecord(fileid, readDic)
+                                Else
+                                    ' replace record
+                                    fw.UpdateRecord(fileid, filecheck, readDic)
+                                End If
                             Else
                                 ' create file
                                 fw.InsertRecord(fileid, readDic)
@@ -584,7 +589,14 @@ Public Class FormMain
                 IO.File.Copy(OpenFileDialog1.FileName, root & "init\dormeria_config.crt")
                 readInitFiles()
             Catch ex As Exception
-
+                log = "EX-0001 : " & ex.Message
+                MsgBox(log)
+                If ex.InnerException IsNot Nothing Then
+                    log = log & " || " & ex.InnerException.ToString
+                Else
+                    log = log & " || "
+                End If
+                logSEL()
             End Try
         End If
     End Sub
