@@ -46,7 +46,7 @@ Public Class FormMgebFavourite
                 Dim str As String = row(4)
                 ' Column 3 is the currency and column 4 the amount, with no digit grouping.
                 ' 1234.56 becomes 1235 in JPY and stays 1234.56 otherwise.
-                If row(3) = "JPY" Then
+                If row(3).ToString = "JPY" Then
                     row(4) = FormatNumber(row(4), 0, TriState.False, TriState.UseDefault, TriState.False)
                 Else
                     row(4) = FormatNumber(row(4), 2, TriState.False, TriState.UseDefault, TriState.False)
@@ -66,6 +66,7 @@ Public Class FormMgebFavourite
         End If
 
         If MsgBox("Confirm to save as Favourite?", MsgBoxStyle.YesNo) = MsgBoxResult.No Then
+            DataGridView1.Columns(0).Visible = False
             Exit Sub
         End If
 
