@@ -84,16 +84,21 @@ Public Class FormMgebPreview
                 doc_path = folderoptionmgeb_1_path & "\"
                 ' Collapses the doubled separator when the configured path already ends in a
                 ' backslash, so "C:\out\" + "\" becomes "C:\out\".
-                doc_path = doc_path.Replace("\\", "\")
+                If doc_path.EndsWith("\\") Then doc_path = doc_path.Substring(0, doc_path.Length - 1)
                 doc_path = doc_path & filename
+            Else
+                log = "OP-0029 : Invalid path."
+                MsgBox(log)
+                logUAL()
+                Return
             End If
 
         End If
 
 
-        ' The file is opened in append mode, so an existing file of the same name is added to, not
-        ' replaced; the name's second-level timestamp keeps names distinct between runs.
-        Dim sw As StreamWriter = New StreamWriter(doc_path, True)
+        ' The file is opened in overwrite mode, so an existing file of the same name is replaced, not
+        ' added to; the name's second-level timestamp keeps names distinct between runs.
+        Dim sw As StreamWriter = New StreamWriter(doc_path, False)
         ' Trim drops leading and trailing whitespace from the whole batch, not from each row.
         sw.Write(strdata.Trim)
         sw.Close()
@@ -112,6 +117,10 @@ Public Class FormMgebPreview
     End Sub
 
     Private Sub ButtonMDMgenerate_Click(sender As Object, e As EventArgs) Handles ButtonMDMgenerate.Click
+        If Label2.Text = "MGeB Validation FAILED" Then
+            MsgBox("MGeB validation failed. Correct the highlighted rows before generating the file.")
+            Return
+        End If
         MDMgenerate()
     End Sub
 
@@ -135,6 +144,7 @@ Public Class FormMgebPreview
         ' keys can therefore skip numbers.
         For Each dr As DataRow In dt.Rows
             isValueExists = False
+            msgstr = ""
             cnt = cnt + 1
             For i = 0 To dt.Columns.Count - 1
                 If IsNothing(dr(i)) Then dr(i) = ""
