@@ -34,7 +34,9 @@ Public Class FormMgebTerms
         Try
             Dim ctr As String() = fr.ReadFile(root & "MMPCtc.html")
             WebBrowser1.DocumentText = ctr(0)
+            ButtonAgree.Enabled = True
         Catch ex As Exception
+            ButtonAgree.Enabled = False
 
         End Try
 
