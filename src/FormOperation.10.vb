@@ -257,6 +257,7 @@ Partial Public Class FormOperation
         Else
             enc_special = current_special
             If MsgBox("Are you sure to remove selected record(s)?", vbYesNo, "Remove Favourite") = MsgBoxResult.No Then
+                enc_special = ""
                 Exit Sub
             End If
 
