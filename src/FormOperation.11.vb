@@ -155,9 +155,9 @@ Partial Public Class FormOperation
     End Sub
 
     Private Sub ButtonPDMcopy_Click(sender As Object, e As EventArgs) Handles ButtonPDMcopy.Click
-        ' CodeBase is a file URI, so the result is a URI to the data folder beside the executable.
+        ' Location is a filesystem path, so the result is the path to the data folder beside the executable.
         ' Replace is case-sensitive and leaves the value unchanged if the executable name differs.
-        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().CodeBase.Replace("mgct.EXE", "data")
+        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().Location.Replace("mgct.EXE", "data")
         If OpenFileDialogPFV.ShowDialog() = DialogResult.OK Then
             TextBoxPFVBrowse.Text = OpenFileDialogPFV.FileName
             ' enc_special is set only while the file is read. It is cleared on the .dat error
@@ -232,6 +232,7 @@ a:
                         log = "OP-0121 : Invalid file format."
                         logUAL()
                         MsgBox(log)
+                        enc_special = ""
                         Exit Sub
                     End If
                     ' Copying is allowed only from a file made for the current debit account.
@@ -239,6 +240,7 @@ a:
                         log = "OP-0120: Invalid debit account."
                         logUAL()
                         MsgBox(log)
+                        enc_special = ""
                         Exit Sub
                     End If
 
@@ -347,7 +349,7 @@ a:
         RadioButtonFO_giro2.Checked = False
         folderoption_1 = "1"
         FOsave_giro()
-        RadioButtonFO_giro2.Text = RadioButtonFO_giro2.Text & "......"
+        RadioButtonFO_giro2.Text = RadioButtonFO_giro2.Text.Replace("......", "") & "......"
         Button_giro.Enabled = False
     End Sub
 
