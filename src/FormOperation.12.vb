@@ -357,7 +357,7 @@ Partial Public Class FormOperation
             PDMsavefile()
 
         Catch ex As Exception
-
+            MsgBox(ex.Message)
         End Try
 
 
@@ -503,11 +503,13 @@ Partial Public Class FormOperation
             sr = New StringReader(WebBrowserBR.DocumentText.Replace("16px", "10px"))
         End If
 
-        Dim writer As PdfWriter = PdfWriter.GetInstance(pdfDoc, New System.IO.FileStream(SaveFileDialogPdf.FileName, System.IO.FileMode.Create))
-        pdfDoc.Open()
-        Dim obj As XMLWorkerHelper = XMLWorkerHelper.GetInstance()
-        obj.ParseXHtml(writer, pdfDoc, sr)
-        pdfDoc.Close()
+        Using fs As New System.IO.FileStream(SaveFileDialogPdf.FileName, System.IO.FileMode.Create)
+            Dim writer As PdfWriter = PdfWriter.GetInstance(pdfDoc, fs)
+            pdfDoc.Open()
+            Dim obj As XMLWorkerHelper = XMLWorkerHelper.GetInstance()
+            obj.ParseXHtml(writer, pdfDoc, sr)
+            pdfDoc.Close()
+        End Using
 
         log = "OP-0001 : PDF has been successfully saved as " & SaveFileDialogPdf.FileName
         MsgBox(log)
