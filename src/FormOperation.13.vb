@@ -235,6 +235,7 @@ Partial Public Class FormOperation
                         Else
                             Dim tr1 As New StreamReader(d.FullName, System.Text.Encoding.Default)
                             Dim lls() As String = Split(tr1.ReadToEnd, vbNewLine)
+                            tr1.Close()
                             ' Keys are bare file names, so the same name in two scanned folders
                             ' makes Add throw. The title is "N/A" until a record supplies one.
                             DicTitle.Add(d.Name, "N/A")
@@ -345,12 +346,14 @@ Partial Public Class FormOperation
                         Else
                             Dim tr1 As New StreamReader(d.FullName, System.Text.Encoding.Default)
                             Dim lls() As String = Split(tr1.ReadToEnd, vbNewLine)
+                            tr1.Close()
                             DicPayment.Add(d.Name, "N/A")
 
                             ' One Payment record that fails either filter is enough to leave the
                             ' whole file out of Temp. Continue For only moves on to the next
                             ' record, not the next file.
                             Dim skip = False
+                            Dim filect As Long = 0
                             For Each r As String In fr.ReadFile(d.FullName)
                                 If r = "" Then
                                 Else
@@ -372,7 +375,7 @@ Partial Public Class FormOperation
 
                                         DicPayment(d.Name) = DicPaymentTemp("Payment") & "|||||" & DicPaymentTemp("Filename") & "|||||" & DicPaymentTemp("TotalRecords")
                                         ' TotalRecords must be numeric, or CLng throws.
-                                        ct += CLng(DicPaymentTemp("TotalRecords"))
+                                        filect += CLng(DicPaymentTemp("TotalRecords"))
                                     End If
                                 End If
                             Next
@@ -381,6 +384,7 @@ Partial Public Class FormOperation
                                 ' lines. The total shown for each row is the TotalRecords field,
                                 ' not this count.
                                 Temp.Add(d.Name, lls.Length - 1)
+                                ct += filect
                             End If
 
                         End If
@@ -452,11 +456,13 @@ Partial Public Class FormOperation
                 sReader = New StringReader(WebBrowserEJF.DocumentText.Replace("16px", "10px"))
             End If
             ' FileMode.Create overwrites any existing file of the same name without asking.
-            Dim writer As PdfWriter = PdfWriter.GetInstance(document, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            document.Open()
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
-            ' Closing the document finishes the PDF. Without it the file on disk is incomplete.
-            document.Close()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(document, fs)
+                document.Open()
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
+                ' Closing the document finishes the PDF. Without it the file on disk is incomplete.
+                document.Close()
+            End Using
             log = "OP-0003 : PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
             logUAL()
@@ -537,7 +543,7 @@ Partial Public Class FormOperation
 
             ' These replacements match the PDF export, so both outputs drop the Action column the
             ' same way.
-            write.Write(WebBrowserJF.DocumentText.Replace("16px", "10px").Replace("colspan='6'", "colspan='5'").Replace("<td>-</td>", "").Replace("<td><input type='button'", "<te style='display:none'><input type='button'").Replace("<td><b>Action</b></td>", ""))
+            write.Write(WebBrowserJF.DocumentText.Replace("16px", "10px").Replace("colspan='6'", "colspan='5'").Replace("<td>-</td>", "").Replace("<td><input type='button'", "<td style='display:none'><input type='button'").Replace("<td><b>Action</b></td>", ""))
             write.Close()
             log = "OP-0006 : Excel has been successfully saved as " & file
             MsgBox(log)
@@ -551,7 +557,7 @@ Partial Public Class FormOperation
         If result = Windows.Forms.DialogResult.OK Then
             Dim file As String = SaveFileDialogExcel.FileName
             Dim write As New StreamWriter(file)
-            write.Write(WebBrowserMGEBF.DocumentText.Replace("16px", "10px").Replace("colspan='6'", "colspan='5'").Replace("<td>-</td>", "").Replace("<td><input type='button'", "<te style='display:none'><input type='button'").Replace("<td><b>Action</b></td>", ""))
+            write.Write(WebBrowserMGEBF.DocumentText.Replace("16px", "10px").Replace("colspan='6'", "colspan='5'").Replace("<td>-</td>", "").Replace("<td><input type='button'", "<td style='display:none'><input type='button'").Replace("<td><b>Action</b></td>", ""))
             write.Close()
             log = "OP-0006 : Excel has been successfully saved as " & file
             MsgBox(log)
