@@ -5,20 +5,21 @@ Partial Public Class FormOperation
 
     Private Sub ButtonEJFencrypt_Click(ByVal sender As Object, ByVal e As EventArgs) Handles ButtonEJFencrypt.Click
         If OpenFileDialogEPF.ShowDialog() = DialogResult.OK Then
-            ' The output name swaps every ".txt" in the full path for ".mzh", e.g. C:\pay\jan.txt
+            ' The output name is the full path with its extension changed to ".mzh", e.g. C:\pay\jan.txt
             ' becomes C:\pay\jan.mzh. The same expression is repeated for both writes and the log
             ' text, so they all name the same file.
-            If MsgBox("Confirm to save the encrypted JomPAY File as " & OpenFileDialogEPF.FileName.Replace(".txt", ".mzh") & "?", MsgBoxStyle.YesNo, "Generate JomPAY File") = MsgBoxResult.No Then Exit Sub
+            If MsgBox("Confirm to save the encrypted JomPAY File as " & Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh") & "?", MsgBoxStyle.YesNo, "Generate JomPAY File") = MsgBoxResult.No Then Exit Sub
             enc_special = current_special
             ' Encoding.Default is the system ANSI code page, so the input is read as such rather
             ' than as UTF-8.
             Dim fr As New StreamReader(OpenFileDialogEPF.FileName, System.Text.Encoding.Default)
             Dim str As String = fr.ReadToEnd
+            fr.Close()
             ' The account name goes to the target before the file contents, in two separate calls.
-            fw.InsertText(OpenFileDialogEPF.FileName.Replace(".txt", ".mzh"), current_accountname)
-            fw.InsertText(OpenFileDialogEPF.FileName.Replace(".txt", ".mzh"), str)
+            fw.InsertText(Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh"), current_accountname)
+            fw.InsertText(Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh"), str)
             enc_special = ""
-            log = "OP-0010 : File has been successfully encrypted as " & OpenFileDialogEPF.FileName.Replace(".txt", ".mzh")
+            log = "OP-0010 : File has been successfully encrypted as " & Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh")
             MsgBox(log)
             logEJF()
             logUAL()
@@ -191,8 +192,8 @@ Partial Public Class FormOperation
                         If Not String.IsNullOrEmpty(TextBoxJFbc.Text.Trim()) Then If dic("TextBoxJFbc").ToUpper.Contains(TextBoxJFbc.Text.Trim().ToUpper) = False Then check_op = False
                         ' The stored value has apostrophes turned into &#39; before comparing, so
                         ' the filter text is matched against that form.
-                        If Not String.IsNullOrEmpty(TextBoxJFrrn.Text.Trim()) Then If dic("TextBoxJFrrn").Replace("'", "&#39;").ToUpper.Contains(TextBoxJFrrn.Text.Trim().ToUpper) = False Then check_op = False
-                        If Not String.IsNullOrEmpty(TextBoxJFarn.Text.Trim()) Then If dic("TextBoxJFarn").Replace("'", "&#39;").ToUpper.Contains(TextBoxJFarn.Text.Trim().ToUpper) = False Then check_op = False
+                        If Not String.IsNullOrEmpty(TextBoxJFrrn.Text.Trim()) Then If dic("TextBoxJFrrn").Replace("'", "&#39;").ToUpper.Contains(TextBoxJFrrn.Text.Trim().Replace("'", "&#39;").ToUpper) = False Then check_op = False
+                        If Not String.IsNullOrEmpty(TextBoxJFarn.Text.Trim()) Then If dic("TextBoxJFarn").Replace("'", "&#39;").ToUpper.Contains(TextBoxJFarn.Text.Trim().Replace("'", "&#39;").ToUpper) = False Then check_op = False
                         If check_op Then
                             i += 1
                             If dic("TextBoxJFbn") Is Nothing Then dic("TextBoxJFbn") = ""
@@ -379,6 +380,7 @@ Partial Public Class FormOperation
         Else
             enc_special = current_special
             If MsgBox("Are you sure to remove selected record(s)?", MsgBoxStyle.YesNo, "Remove Favourite") = MsgBoxResult.No Then
+                enc_special = ""
                 Exit Sub
             Else
                 Dim whole_file As String = root & "system\" & current_username & "_jfavourite.crt"
