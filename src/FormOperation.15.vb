@@ -44,10 +44,9 @@ Partial Public Class FormOperation
                     JDMgrid2form()
                     Exit Sub
                 Else
-                    ' On the new row, execution falls through. "blank" is never a key of
-                    ' options_jfavourite, so the lookup below throws and the outer Catch ends the
-                    ' handler without saving.
+                    ' On the new row, the form is refreshed and the handler ends without saving.
                     JDMgrid2form()
+                    Exit Sub
                 End If
 
             End If
@@ -74,15 +73,15 @@ Partial Public Class FormOperation
             JDMsavefile()
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
 
         End Try
     End Sub
     Private Sub JDMsavefile()
 
-        ' Returns without saving while a _temp- file for this date and user exists. That name is
-        ' the staging file written below, so one left behind makes every later save return here.
-        If File.Exists(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat") Then Exit Sub
+        ' A _temp- file for this date and user left behind by an earlier save is removed, since
+        ' the staging file is written again below from the grid.
+        If File.Exists(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat") Then File.Delete(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat")
         ' enc_special holds current_special only while files are read or written, and is cleared
         ' at the end. An exception before then leaves it set.
         enc_special = current_special
@@ -159,12 +158,15 @@ Partial Public Class FormOperation
 
         fw.WriteFile(templist.ToArray, root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat")
 
-        ' File.Move throws when the target already exists, so the old file is deleted first.
-        ' Between this delete and the move, only the _temp- file holds the batch.
-        If File.Exists(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename) Then File.Delete(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename)
-
-        File.Move(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat",
-        root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename)
+        ' File.Move throws when the target already exists, so an existing file is replaced
+        ' instead and keeps its old content if the replace fails.
+        If File.Exists(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename) Then
+            File.Replace(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat",
+            root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename, Nothing)
+        Else
+            File.Move(root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerJDMvaluedate.Text & "_temp-" & current_username & ".dat",
+            root & "datajom\" & DateTimePickerJDMvaluedate.Text.Substring(0, 4) & "\" & current_special & temp_filename)
+        End If
         enc_special = ""
     End Sub
     Public Sub LoadGridMGeBFavourite()
@@ -318,7 +320,7 @@ Partial Public Class FormOperation
             End Try
 
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
     End Sub
     Private Sub JDMgrid2form()
