@@ -231,15 +231,23 @@ Partial Public Class FormOperation
             DateTimePickerJDMvaluedate.Value = DateTime.Now
         ElseIf DateTimePickerJDMvaluedate.Value.Ticks > DateTime.Now.AddDays(30).Ticks Then
             DateTimePickerJDMvaluedate.Value = DateTime.Now.AddDays(30)
+        End If
 
-        ElseIf DateTimePickerJDMvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
-            ' Saturday plus 2 days and Sunday plus 1 day both land on Monday.
+        If DateTimePickerJDMvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
+            ' Saturday plus 2 days and Sunday plus 1 day both land on Monday, or on the Friday
+            ' before when that Monday is past the 30-day cap.
             DateTimePickerJDMvaluedate.Value = DateTimePickerJDMvaluedate.Value.AddDays(2)
+            If DateTimePickerJDMvaluedate.Value.Ticks > DateTime.Now.AddDays(30).Ticks Then
+                DateTimePickerJDMvaluedate.Value = DateTimePickerJDMvaluedate.Value.AddDays(-3)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
         ElseIf DateTimePickerJDMvaluedate.Value.DayOfWeek = DayOfWeek.Sunday Then
             DateTimePickerJDMvaluedate.Value = DateTimePickerJDMvaluedate.Value.AddDays(1)
+            If DateTimePickerJDMvaluedate.Value.Ticks > DateTime.Now.AddDays(30).Ticks Then
+                DateTimePickerJDMvaluedate.Value = DateTimePickerJDMvaluedate.Value.AddDays(-3)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
@@ -316,8 +324,8 @@ Partial Public Class FormOperation
             For Each cell As DataGridViewCell In row.Cells
 
                 cell.Style.BackColor = Color.White
-                ' DBNull is replaced by "" so the Trim and ToString calls below do not fail on it.
-                If cell.Value Is DBNull.Value Then cell.Value = ""
+                ' DBNull and Nothing are replaced by "" so the Trim and ToString calls below do not fail on them.
+                If cell.Value Is DBNull.Value OrElse cell.Value Is Nothing Then cell.Value = ""
 
             Next
 
@@ -425,14 +433,13 @@ Partial Public Class FormOperation
 
             End If
 
-            ' If any of these cells is still Nothing, ToString throws and that row skips the
-            ' duplicate check.
+            ' Empty cells were replaced by "" above, so ToString does not throw here.
             Try
 
                 If Not String.IsNullOrEmpty(Trim(row.Cells("jrrn").Value)) Then
-                    ' Rows ticked in the grid are compared on biller code, name and Ref-1. The
-                    ' file id built below uses Ref-2 in place of the name.
-                    If jbcrows.Contains(row.Cells("jbc").Value.ToString.Trim + row.Cells("jbn").Value.ToString.Trim + row.Cells("jrrn").Value.ToString.Trim) Then
+                    ' Rows ticked in the grid are compared on biller code, Ref-2 and Ref-1, the
+                    ' same parts as the file id built below.
+                    If jbcrows.Contains(row.Cells("jbc").Value.ToString.Trim + row.Cells("jarn").Value.ToString.Trim + row.Cells("jrrn").Value.ToString.Trim) Then
                         duprrn = True
                         For Each cell As DataGridViewCell In row.Cells
 
@@ -441,7 +448,7 @@ Partial Public Class FormOperation
                         Next
                     Else
 
-                        jbcrows.Add(row.Cells("jbc").Value.ToString.Trim + row.Cells("jbn").Value.ToString.Trim + row.Cells("jrrn").Value.ToString.Trim)
+                        jbcrows.Add(row.Cells("jbc").Value.ToString.Trim + row.Cells("jarn").Value.ToString.Trim + row.Cells("jrrn").Value.ToString.Trim)
                     End If
                 End If
             Catch ex As Exception
