@@ -155,7 +155,9 @@ Partial Public Class FormOperation
             rt.bn = row.Cells("jbn").Value
             ' Two decimals and no digit grouping, so 1234.5 becomes "1234.50". No comma enters the
             ' pipe-separated line, and the text still converts back to a number for the total.
-            rt.amount = FormatNumber(row.Cells("jamount").Value, 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
+            If IsNumeric(row.Cells("jamount").Value) Then
+                rt.amount = FormatNumber(row.Cells("jamount").Value, 2, TriState.UseDefault, TriState.UseDefault, TriState.False)
+            End If
             rt.rrn = row.Cells("jrrn").Value
             rt.arn = row.Cells("jarn").Value
 
