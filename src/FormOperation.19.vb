@@ -42,7 +42,10 @@ Partial Public Class FormOperation
         Dim checksystemx As Boolean = False
         Dim IsParamWildChar As Boolean = hasWildCharacters(checkstringx, checksystemx)
         If IsParamWildChar Then
+            Dim caretPos As Integer = senderTextBox.SelectionStart
+            Dim oldLength As Integer = senderTextBox.Text.Length
             senderTextBox.Text = replaceWildCharacters(senderTextBox.Text)
+            senderTextBox.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - senderTextBox.Text.Length), senderTextBox.Text.Length))
         End If
     End Sub
 
@@ -71,20 +74,29 @@ Partial Public Class FormOperation
             Exit Sub
         End If
         directreturn = True
-        ' Only one adjustment is made per change: past dates go to now, dates beyond 30 days go to
-        ' now plus 30, Saturday moves forward 2 days and Sunday forward 1 day, so both land on
-        ' Monday.
+        ' Past dates go to now and dates beyond 30 days go to now plus 30. The result is then
+        ' checked for a weekend: Saturday moves forward 2 days and Sunday forward 1 day, so both
+        ' land on Monday, unless that passes the 30-day limit, when both go back to Friday.
         If Me.DateTimePickerPDMCPvaluedate.Value.Ticks < Date.Now.Ticks Then
             Me.DateTimePickerPDMCPvaluedate.Value = Date.Now()
         ElseIf Me.DateTimePickerPDMCPvaluedate.Value.Ticks > Date.Now().AddDays(30).Ticks Then
             Me.DateTimePickerPDMCPvaluedate.Value = Date.Now().AddDays(30)
-        ElseIf Me.DateTimePickerPDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
-            Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(2)
+        End If
+        If Me.DateTimePickerPDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
+            If Me.DateTimePickerPDMCPvaluedate.Value.AddDays(2).Ticks > Date.Now().AddDays(30).Ticks Then
+                Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(-1)
+            Else
+                Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(2)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
         ElseIf Me.DateTimePickerPDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Sunday Then
-            Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(1)
+            If Me.DateTimePickerPDMCPvaluedate.Value.AddDays(1).Ticks > Date.Now().AddDays(30).Ticks Then
+                Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(-2)
+            Else
+                Me.DateTimePickerPDMCPvaluedate.Value = Me.DateTimePickerPDMCPvaluedate.Value.AddDays(1)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
@@ -110,6 +122,7 @@ Partial Public Class FormOperation
         End If
         If e.KeyCode = Keys.Delete Then
             DataGridViewPDMCP.Rows(curCellCol).Cells(curCellRow).Value = ""
+            PDMCP_total()
         ElseIf e.Control AndAlso e.KeyCode = Keys.V Then
             If curCellCol < 0 Then
                 curCellCol = 0
@@ -117,8 +130,6 @@ Partial Public Class FormOperation
             If curCellRow < 0 Then
                 curCellRow = 0
             End If
-            Me.ButtonPDMCPpgf.Enabled = False
-            Me.ButtonPDMCPpgf.BackColor = Color.Gray
             Try
                 Dim directreturn As Boolean = False
                 ' Lines are trimmed below, so blank or whitespace-only lines take no grid row and
@@ -151,9 +162,8 @@ Partial Public Class FormOperation
                             End If
                             maxusableCol = maxusableCol + 1
                         Next
-                        ' The preview button is enabled again only once a non-blank line has been
-                        ' written. An empty clipboard, or an exception before this point, leaves
-                        ' it disabled and grey.
+                        ' The preview button is enabled once a non-blank line has been written. An
+                        ' empty clipboard, or an exception before this point, leaves it as it was.
                         Me.ButtonPDMCPpgf.Enabled = True
                         Me.ButtonPDMCPpgf.BackColor = Color.MidnightBlue
                         maxusableRow += 1
@@ -211,13 +221,22 @@ Partial Public Class FormOperation
             Me.DateTimePickerJDMCPvaluedate.Value = Date.Now()
         ElseIf Me.DateTimePickerJDMCPvaluedate.Value.Ticks > Date.Now().AddDays(30).Ticks Then
             Me.DateTimePickerJDMCPvaluedate.Value = Date.Now().AddDays(30)
-        ElseIf Me.DateTimePickerJDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
-            Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(2)
+        End If
+        If Me.DateTimePickerJDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
+            If Me.DateTimePickerJDMCPvaluedate.Value.AddDays(2).Ticks > Date.Now().AddDays(30).Ticks Then
+                Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(-1)
+            Else
+                Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(2)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
         ElseIf Me.DateTimePickerJDMCPvaluedate.Value.DayOfWeek = DayOfWeek.Sunday Then
-            Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(1)
+            If Me.DateTimePickerJDMCPvaluedate.Value.AddDays(1).Ticks > Date.Now().AddDays(30).Ticks Then
+                Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(-2)
+            Else
+                Me.DateTimePickerJDMCPvaluedate.Value = Me.DateTimePickerJDMCPvaluedate.Value.AddDays(1)
+            End If
             log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
             logUAL()
             MsgBox(log)
@@ -239,6 +258,7 @@ Partial Public Class FormOperation
         End If
         If e.KeyCode = Keys.Delete Then
             DataGridViewJDMCP.Rows(curCellCol).Cells(curCellRow).Value = ""
+            JDMCP_total()
         ElseIf e.Control AndAlso e.KeyCode = Keys.V Then
             If curCellCol < 0 Then
                 curCellCol = 0
@@ -246,8 +266,6 @@ Partial Public Class FormOperation
             If curCellRow < 0 Then
                 curCellRow = 0
             End If
-            Me.ButtonJDMCPpreview.Enabled = False
-            Me.ButtonJDMCPpreview.BackColor = Color.Gray
             Try
                 Dim directreturn As Boolean = False
                 ' This paste works the same as the PDM CP grid above: grow rows first, then fill
