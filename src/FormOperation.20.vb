@@ -20,7 +20,7 @@ Partial Public Class FormOperation
 
         ' Only the exact name mgct.EXE in the assembly location is replaced by "data"; under any
         ' other name the location is left unchanged.
-        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().CodeBase.Replace("mgct.EXE", "data")
+        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().Location.Replace("mgct.EXE", "data")
 
         OpenFileDialogPFV.FileName = "yyyyMMddHHmmss.csv"
         OpenFileDialogPFV.Filter = "MGeB files (*.csv)|*.csv"
@@ -156,6 +156,8 @@ Partial Public Class FormOperation
                     Me.WebBrowserMgebFV.Document.Write("")
                     Me.WebBrowserMgebFV.Refresh()
                     Exit Sub
+                Finally
+                    parser.Close()
                 End Try
             End If
             parser.Close()
@@ -168,8 +170,8 @@ Partial Public Class FormOperation
             parser.Delimiters = New String() {","}
 
             While Not parser.EndOfData
-                ' ReadFields throws before anything is appended for a malformed line, so that line
-                ' is dropped from both the page and the print text without a message.
+                ' ReadFields throws before anything is appended for a malformed line; such a line,
+                ' or one with too few fields for the columns, marks the file invalid.
                 Try
                     fields = parser.ReadFields()
 
@@ -217,7 +219,14 @@ Partial Public Class FormOperation
                     End If
                     csvMGEBFVPrint += vbCrLf
                     html += "</tr>"
-                Catch ex As MalformedLineException
+                Catch ex As Exception When TypeOf ex Is MalformedLineException OrElse TypeOf ex Is IndexOutOfRangeException
+                    parser.Close()
+                    MsgBox("Invalid file.")
+                    Me.WebBrowserMgebFV.Navigate("about:blank")
+                    Me.WebBrowserMgebFV.Document.OpenNew(False)
+                    Me.WebBrowserMgebFV.Document.Write("")
+                    Me.WebBrowserMgebFV.Refresh()
+                    Exit Sub
                 End Try
             End While
             parser.Close()
