@@ -123,6 +123,8 @@ Partial Public Class FormOperation
                     logUAL()
                     logMDMGEB()
                     Exit Sub
+                Finally
+                    MyReader.Close()
                 End Try
             End If
             ' The file is closed before the confirmation prompt and reopened for the full read.
@@ -230,6 +232,15 @@ Partial Public Class FormOperation
                     currentTable.Rows.Add(tempData)
 
                 Catch ex As Microsoft.VisualBasic.FileIO.MalformedLineException
+                Catch ex As Exception When TypeOf ex Is IndexOutOfRangeException OrElse TypeOf ex Is KeyNotFoundException
+                    ' A row with more fields than the first one has no slot or field for them.
+                    MyReader.Close()
+                    currentTable.Rows.Clear()
+                    log = "OP0052:Invalid MGeB File"
+                    MsgBox(log)
+                    logUAL()
+                    logMDMGEB()
+                    Exit Sub
                 End Try
             End While
             MyReader.Close()
