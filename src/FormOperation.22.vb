@@ -150,8 +150,8 @@ Partial Public Class FormOperation
                 If current_permission.Contains("CheckBoxMFae") Then
                     ' The checkbox value and the button names carry the record id. Button ids use
                     ' count, while checkbox ids use t.
-                    html = html & "<tr><td>" & t & "</td>" &
-            "<td><input type='checkbox' id='checkbox" & t & "' value='" & System.Net.WebUtility.HtmlEncode(temp("id")) & "' /></td>" &
+                    html = html & "<tr><td><input type='checkbox' id='checkbox" & t & "' value='" & System.Net.WebUtility.HtmlEncode(temp("id")) & "' /></td>" &
+            "<td>" & t & "</td>" &
             "<td style='word-wrap: break-word;'>" & System.Net.WebUtility.HtmlEncode(temp("4")) & "&nbsp;</td>" &
             "<td style='word-wrap: break-word;'>" & pytx & "&nbsp;</td>" &
             "<td style='word-wrap: break-word;'>" & System.Net.WebUtility.HtmlEncode(temp(ben)) & "&nbsp;</td>" &
@@ -342,7 +342,7 @@ Partial Public Class FormOperation
     End Sub
     ''' <summary>
     ''' Opens FormMgebFavourite on a one-row table holding the record's editable fields. Any
-    ''' exception, such as a field key missing from the record, is swallowed, and the list is still
+    ''' exception, such as a field key missing from the record, is shown, and the list is still
     ''' reloaded below.
     ''' </summary>
     Private Sub updateMgebFavourite(sender As Object, e As HtmlElementEventArgs)
@@ -461,7 +461,8 @@ Partial Public Class FormOperation
             LoadGridMGeBFavourite()
 
         Catch ex As Exception
-
+            enc_special = ""
+            MsgBox(ex.Message)
         End Try
 
         LoadMgebFFavourite()
