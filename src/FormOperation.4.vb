@@ -336,12 +336,12 @@ Partial Public Class FormOperation
         Dim content As String = "<html><head><style>*{font-size:16px;font-family:Microsoft Sans Serif,Sans Serif,Arial}</style></head><body>"
         Dim transcount As Integer = 0
 
-        ' CodeBase is a file URI. The match on "mgct.EXE" is case-sensitive, so a differently
-        ' named executable leaves the path unchanged.
-        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().CodeBase.Replace("mgct.EXE", "data")
+        ' Location is a filesystem path. The match on "mgct.EXE" is case-sensitive, so a
+        ' differently named executable leaves the path unchanged.
+        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly().Location.Replace("mgct.EXE", "data")
         If OpenFileDialogPFV.ShowDialog() = DialogResult.OK Then
             ' enc_special holds the current user's value only while the file is read, and it is
-            ' cleared again at the end, including when the dialog is cancelled.
+            ' cleared before each early return and at the end, also when the dialog is cancelled.
             enc_special = current_special
             TextBoxPFVBrowse.Text = OpenFileDialogPFV.FileName
 
@@ -354,6 +354,7 @@ Partial Public Class FormOperation
                 ' contains "\Yes".
                 If current_permission = "Yes" And TextBoxPFVBrowse.Text.Contains("\Yes") Then
                     MsgBox("You are not authorised to view the file.")
+                    enc_special = ""
                     Return
                 End If
 
@@ -372,6 +373,7 @@ Partial Public Class FormOperation
                         WebBrowserPFV.Document.OpenNew(False)
                         WebBrowserPFV.Document.Write("")
                         WebBrowserPFV.Refresh()
+                        enc_special = ""
                         Return
                     Else
                         If dict("Filename") <> System.IO.Path.GetFileName(TextBoxPFVBrowse.Text) Then
@@ -379,6 +381,7 @@ Partial Public Class FormOperation
                             WebBrowserPFV.Document.OpenNew(False)
                             WebBrowserPFV.Document.Write("")
                             WebBrowserPFV.Refresh()
+                            enc_special = ""
                             Return
                         End If
                     End If
@@ -403,6 +406,7 @@ Partial Public Class FormOperation
                 ' empty.
                 If current_special = "" And data(0) = "" Then
                     MsgBox("You are not authorised to view the file.")
+                    enc_special = ""
                     Return
                 End If
 
@@ -414,6 +418,7 @@ Partial Public Class FormOperation
                     log = "OP-0121 : Invalid file format."
                     logUAL()
                     MsgBox(log)
+                    enc_special = ""
                     Return
                 End If
 
@@ -423,6 +428,7 @@ Partial Public Class FormOperation
                     log = "OP-0120 : Invalid debit account."
                     logUAL()
                     MsgBox(log)
+                    enc_special = ""
                     Return
                 End If
 
@@ -451,6 +457,7 @@ Partial Public Class FormOperation
                     WebBrowserPFV.Document.OpenNew(False)
                     WebBrowserPFV.Document.Write("")
                     WebBrowserPFV.Refresh()
+                    enc_special = ""
                     Return
                 End If
 
