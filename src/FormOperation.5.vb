@@ -413,6 +413,7 @@ Partial Public Class FormOperation
                         ' 3; if the last line has no CRLF, the file counts one fewer.
                         sr1 = New System.IO.StreamReader(fi.FullName, System.Text.Encoding.Default)
                         Dim block() As String = Split(sr1.ReadToEnd, vbCrLf)
+                        sr1.Close()
                         ' Add throws on a duplicate key, so a batch file name may appear only once
                         ' across all selected folders. The entry starts as "N/A" and stays so when
                         ' no record carries a title.
@@ -490,14 +491,14 @@ Partial Public Class FormOperation
     End Sub
 
     ''' <summary>
-    ''' After confirmation, writes the chosen text file to the same path with .txt replaced by .mzh.
+    ''' After confirmation, writes the chosen text file to the same path with its extension replaced by .mzh.
     ''' </summary>
     Private Sub ButtonEPFencrypt_Click(sender As Object, e As EventArgs) Handles ButtonEPFencrypt.Click
         If OpenFileDialogEPF.ShowDialog = DialogResult.OK Then
-            ' The .mzh path is built with the same Replace in the prompt, in both writes and in
-            ' the log message. Every ".txt" in the full path is replaced, so keep these four in
+            ' The .mzh path is built with the same ChangeExtension in the prompt, in both writes and in
+            ' the log message. Only the file's extension is replaced, so keep these four in
             ' step.
-            Dim result As Integer = MsgBox("Confirm to save the encrypted GIRO File as " & OpenFileDialogEPF.FileName.Replace(".txt", ".mzh") & "?", MsgBoxStyle.YesNo, "Generate GIRO File")
+            Dim result As Integer = MsgBox("Confirm to save the encrypted GIRO File as " & Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh") & "?", MsgBoxStyle.YesNo, "Generate GIRO File")
             If result = vbNo Then
                 Exit Sub
             End If
@@ -507,12 +508,13 @@ Partial Public Class FormOperation
             Dim sr1 As System.IO.StreamReader
             sr1 = New System.IO.StreamReader(OpenFileDialogEPF.FileName, System.Text.Encoding.Default)
             Dim theBlock As String = sr1.ReadToEnd
+            sr1.Close()
             ' The account name is passed before the file text, both to the same .mzh path; keep
             ' this order.
-            fw.InsertText(OpenFileDialogEPF.FileName.Replace(".txt", ".mzh"), current_accountname)
-            fw.InsertText(OpenFileDialogEPF.FileName.Replace(".txt", ".mzh"), theBlock)
+            fw.InsertText(Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh"), current_accountname)
+            fw.InsertText(Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh"), theBlock)
             enc_special = ""
-            log = "OP-0010 : File has been successfully encrypted as " + OpenFileDialogEPF.FileName.Replace(".txt", ".mzh")
+            log = "OP-0010 : File has been successfully encrypted as " + Path.ChangeExtension(OpenFileDialogEPF.FileName, ".mzh")
             MsgBox(log)
             logEPF()
             logUAL()
