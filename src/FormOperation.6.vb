@@ -26,14 +26,16 @@ Partial Public Class FormOperation
 
             ' The writer must be attached before doc.Open. FileMode.Create overwrites any file of
             ' that name.
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
 
-            ' XMLWorker parses the text as XHTML, so the page markup must be well-formed for this
-            ' to succeed.
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                ' XMLWorker parses the text as XHTML, so the page markup must be well-formed for this
+                ' to succeed.
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
 
-            doc.Close()
+                doc.Close()
+            End Using
 
             log = "OP-0002 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
@@ -57,12 +59,14 @@ Partial Public Class FormOperation
             End If
 
 
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
 
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
 
-            doc.Close()
+                doc.Close()
+            End Using
 
             log = "OP-0001 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
@@ -86,12 +90,14 @@ Partial Public Class FormOperation
             End If
 
 
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
 
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
 
-            doc.Close()
+                doc.Close()
+            End Using
 
             log = "OP-0003 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
@@ -146,10 +152,12 @@ Partial Public Class FormOperation
                 html_with_sig = "<html><body>&nbsp;</body></html>"
             End If
             Dim strReader As New StringReader(html_with_sig)
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
-            doc.Close()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                doc.Close()
+            End Using
 
             log = "OP-0005 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
@@ -184,12 +192,14 @@ Partial Public Class FormOperation
 
             End If
 
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
 
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
 
-            doc.Close()
+                doc.Close()
+            End Using
 
             log = "OP-0006 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
