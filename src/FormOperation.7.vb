@@ -145,26 +145,32 @@ Partial Public Class FormOperation
         Else
             If DateTimePickerPDMvaluedate.Value.Ticks > Date.Now.AddDays(30).Ticks Then
                 DateTimePickerPDMvaluedate.Value = Date.Now.AddDays(30)
-            Else
-                ' A Saturday moves forward two days and a Sunday one day, so both land on the
-                ' following Monday.
-                If DateTimePickerPDMvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
-                    DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(2)
+            End If
+        End If
 
-                    log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
-                    logUAL()
+        ' A Saturday moves forward two days and a Sunday one day, so both land on the
+        ' following Monday. If that Monday is past the 30-day cap, the preceding Friday is used.
+        If DateTimePickerPDMvaluedate.Value.DayOfWeek = DayOfWeek.Saturday Then
+            DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(2)
+            If DateTimePickerPDMvaluedate.Value.Ticks > Date.Now.AddDays(30).Ticks Then
+                DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(-3)
+            End If
 
-                    MsgBox(log)
-                Else
-                    If DateTimePickerPDMvaluedate.Value.DayOfWeek = DayOfWeek.Sunday Then
-                        DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(1)
+            log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
+            logUAL()
 
-                        log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
-                        logUAL()
-
-                        MsgBox(log)
-                    End If
+            MsgBox(log)
+        Else
+            If DateTimePickerPDMvaluedate.Value.DayOfWeek = DayOfWeek.Sunday Then
+                DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(1)
+                If DateTimePickerPDMvaluedate.Value.Ticks > Date.Now.AddDays(30).Ticks Then
+                    DateTimePickerPDMvaluedate.Value = DateTimePickerPDMvaluedate.Value.AddDays(-3)
                 End If
+
+                log = "OP-0031 : Please do not select Saturday, Sunday or public holiday."
+                logUAL()
+
+                MsgBox(log)
             End If
         End If
 
@@ -177,10 +183,10 @@ Partial Public Class FormOperation
 
     Private Sub PDMsavefile()
 
-        ' If the temp file for this date and user is already present, the save does nothing rather
-        ' than overwrite it.
+        ' If the temp file for this date and user is already present, it is left over from a save
+        ' that did not finish, so it is removed before writing again.
         If File.Exists(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat") Then
-            Exit Sub
+            File.Delete(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat")
         End If
 
         enc_special = current_special
