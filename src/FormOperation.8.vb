@@ -193,8 +193,9 @@ Partial Public Class FormOperation
                 enc_special = current_special
                 ' Date and time are read once so the file name and every H line carry the same
                 ' stamp. datenow.Substring(2) drops the century, giving yyMMdd.
-                Dim datenow As String = Now.ToString("yyyyMMdd")
-                Dim timenow As String = Now.ToString("HHmmss")
+                Dim stampnow As DateTime = Now
+                Dim datenow As String = stampnow.ToString("yyyyMMdd")
+                Dim timenow As String = stampnow.ToString("HHmmss")
 
                 If Encrypted = True Then
                     SaveFileDialogDormeria.FileName = "GIRO-" & datenow & timenow & "-" & TextBoxPDMtitle.Text & ".mzh"
@@ -212,7 +213,7 @@ Partial Public Class FormOperation
                 Dim rbi_code_to_write As String = ""
                 Dim file_to_write As String = ""
                 Dim record_file As String = current_special & DateTimePickerPDMvaluedate.Text & "-" & current_username & ".dat"
-                Dim record_file_new As String = current_special & DateTimePickerPDMvaluedate.Text & "_" & DateTime.Now.ToString("yyyyMMddHHmmss") & "-" & current_username & ".dat"
+                Dim record_file_new As String = current_special & DateTimePickerPDMvaluedate.Text & "_" & stampnow.ToString("yyyyMMddHHmmss") & "-" & current_username & ".dat"
                 ' Option "1" asks for the target through the save dialog. Any other option writes
                 ' into folderoption_1_path. If that folder is missing nothing is written, and only
                 ' option "2" reports OP-0029.
