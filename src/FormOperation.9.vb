@@ -32,7 +32,7 @@ Partial Public Class FormOperation
     End Sub
     ''' <summary>
     ''' This runs on the favourite combo editing control, so sender must be a
-    ''' DataGridViewComboBoxEditingControl. Any exception is swallowed. Cells are set one by one, so
+    ''' DataGridViewComboBoxEditingControl. Any exception is shown to the user. Cells are set one by one, so
     ''' a failure part way through leaves the row partly filled.
     ''' </summary>
     Public Sub FavouriteComboSelectionChanged(ByVal sender As Object, ByVal e As System.EventArgs)
@@ -81,7 +81,7 @@ Partial Public Class FormOperation
             DataGridViewPDM.Rows(p.Y).Cells("brn").Value = r("TextBoxMFbrn")
             DataGridViewPDM.Rows(p.Y).Cells("pn").Value = r("TextBoxMFpn")
         Catch ex As Exception
-
+            MessageBox.Show(ex.Message)
         End Try
 
     End Sub
@@ -196,10 +196,9 @@ Partial Public Class FormOperation
                     End If
                 End If
             End If
-            ' The header checks role "Admin", but rows check username "admin". An Admin-role user
-            ' without CheckBoxASae therefore sees Add User but no Update buttons. The "admin"
-            ' account row never gets an Update button.
-            If Not current_permission.Contains("CheckBoxASae") And current_username <> "admin" Then
+            ' Rows accept role "Admin" as the header does, and also the username "admin". The
+            ' "admin" account row never gets an Update button.
+            If Not current_permission.Contains("CheckBoxASae") And current_username <> "admin" And current_role <> "Admin" Then
                 s &= "<tr><td>" & HtmlText(j("Username")) & "&nbsp;</td><td>" & HtmlText(j("Role")) & "&nbsp;</td><td>" & HtmlText(j("Special")) & "&nbsp;</td><td>" & HtmlText(j("Status")) & "&nbsp;</td><td> - </td></tr>"
             ElseIf j("Username") = "admin" Then
                 s &= "<tr><td>" & HtmlText(j("Username")) & "&nbsp;</td><td>" & HtmlText(j("Role")) & "&nbsp;</td><td>" & HtmlText(j("Special")) & "&nbsp;</td><td>" & HtmlText(j("Status")) & "&nbsp;</td><td> - </td></tr>"
