@@ -484,7 +484,7 @@ Module Module1
     ''' </summary>
     Function bankname_mgeb(ByVal strInput As String) As Boolean
         Dim loRegex As System.Text.RegularExpressions.Regex
-        Dim lcPattern As String = "[^a-zA-Z0-9 -:().,+/?{}!%&*<>;@#_$~|`\[]^""""""]"
+        Dim lcPattern As String = "[^a-zA-Z0-9 -:().,+/?{}!%&*<>;@#_$~|`\[\]^""""""]"
         Dim lcReplace As String = ""
         Dim lcInput As String = strInput
         Dim loMatch As System.Text.RegularExpressions.Match = System.Text.RegularExpressions.Regex.Match(lcInput, lcPattern)
