@@ -14,7 +14,7 @@ Public Class ObjMgebTT
     Function ToCSV() As String
         Dim str As String = ""
         For i As Integer = 1 To maxfieldcount - 1
-            str += """" & dic(i).value & ""","
+            str += """" & dic(i).value.Replace("""", """""") & ""","
         Next
         If dic(maxfieldcount).value = "1" Then
             ' The string ends with the comma added after field 103, so only that comma is removed.
@@ -117,7 +117,7 @@ Public Class ObjMgebTT
                     ElseIf dic(6).value.Substring(dic(6).value.Count - 3, 1) <> "." Then
                         str += dic(6).name & " is invalid." & vbCrLf
                         dic(6).iserror = True
-                    ElseIf CDbl(dic(6).value) > 1000000 Then
+                    ElseIf Not IsNumeric(dic(6).value) OrElse CDbl(dic(6).value) > 1000000 Then
                         str += dic(6).name & " is invalid." & vbCrLf
                         dic(6).iserror = True
                     End If
