@@ -46,9 +46,9 @@ Public Class ObjMgebInHouse
         Dim result As String = ""
 
         'validation 1
-        If dic.Item(104).value = "1" Then
+        If dic.Item(104).value.Trim = "1" Then
             ' Payment Method is derived from field 104 before the loop. Field 2 is automatic, so
-            ' the loop leaves this value as set. Field 104 is read here before it is trimmed.
+            ' the loop leaves this value as set. Field 104 is compared here in its trimmed form.
             dic.Item(2).value = "INHOUSE"
         Else
             dic.Item(2).value = "INHOUSE with Debit"
@@ -106,7 +106,7 @@ Public Class ObjMgebInHouse
                         Else
                             ' 1000000.00 is accepted, 1000000.01 is rejected, for any non-JPY
                             ' currency.
-                            If CDbl(dic.Item(6).value) > 1000000 Then 'maximum value at the moment
+                            If Not IsNumeric(dic.Item(6).value) OrElse CDbl(dic.Item(6).value) > 1000000 Then 'maximum value at the moment
                                 result &= dic.Item(6).name & " is invalid." & vbCrLf
                                 dic.Item(6).iserror = True
                             End If
