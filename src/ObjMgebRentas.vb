@@ -49,7 +49,10 @@ Public Class ObjMgebRentas
         ' "10000.00" passes.
         If Not String.IsNullOrEmpty(dic(6).value) Then
             If dic(6).value.Count > 2 Then
-                If dic(6).value < 10000 Then
+                If Not IsNumeric(dic(6).value) Then
+                    str += dic(6).name & " is invalid." & vbCrLf
+                    dic(6).iserror = True
+                ElseIf dic(6).value < 10000 Then
                     str += dic(6).name & " is invalid. Minimum amount is MYR10000.00" & vbCrLf
                     dic(6).iserror = True
                 ElseIf dic(6).value.Substring(dic(6).value.Count - 3, 1) <> "." Then
