@@ -37,14 +37,15 @@ Public Class FormGiroTerms
 
     ''' <summary>
     ''' Activated fires on every refocus, so the page is reread each time; a read failure leaves the
-    ''' browser unchanged.
+    ''' browser unchanged and Agree disabled.
     ''' </summary>
     Private Sub FormJomTerms_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             Dim lines() As String = fr.ReadFile(root & "GIROtc.html")
             WebBrowser1.DocumentText = lines(0)
+            ButtonAgree.Enabled = True
         Catch ex As Exception
-
+            ButtonAgree.Enabled = False
         End Try
     End Sub
 
