@@ -20,7 +20,7 @@ Public Class ObjMgebGiro
         For fieldcount = 1 To maxfieldcount - 1
             ' """" is one quote character and """," is a quote then a comma, so value ABC is
             ' written as "ABC",.
-            result = result & """" & dic.Item(fieldcount).value & ""","
+            result = result & """" & dic.Item(fieldcount).value.Replace("""", """""") & ""","
         Next
         ' The last field gets a closing quote and CRLF but no trailing comma.
         result = result & """" & dic.Item(maxfieldcount).value & """" & vbCrLf
@@ -80,7 +80,7 @@ Public Class ObjMgebGiro
                 Else
                     ' Reached only when the format passes: 1000000.00 is accepted, 1000000.01 is
                     ' rejected.
-                    If CDbl(dic.Item(6).value) > 1000000 Then 'maximum value at the moment
+                    If Not IsNumeric(dic.Item(6).value) OrElse CDbl(dic.Item(6).value) > 1000000 Then 'maximum value at the moment
                         result &= dic.Item(6).name & " is invalid." & vbCrLf
                         dic.Item(6).iserror = True
                     End If

@@ -20,7 +20,7 @@ Public Class ObjMgebInHouse
 
         'GEBT INHOUSE 104
         For fieldcount = 1 To maxfieldcount - 1
-            result = result & """" & dic.Item(fieldcount).value & ""","
+            result = result & """" & dic.Item(fieldcount).value.Replace("""", """""") & ""","
         Next
 
         'validation for 104 at the end

@@ -13,7 +13,7 @@ Public Class ObjMgebRentas
     Function ToCSV() As String
         Dim str As String = ""
         For i As Integer = 1 To maxfieldcount - 1
-            str += """" & dic(i).value & ""","
+            str += """" & dic(i).value.Replace("""", """""") & ""","
         Next
         str += """" & dic(maxfieldcount).value & """" & vbCrLf
         Return str
