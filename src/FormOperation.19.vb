@@ -154,7 +154,7 @@ Partial Public Class FormOperation
                         maxusableCol = curCellRow
                         ' Tab-separated values fill cells to the right of the current cell. Values
                         ' past the last column are dropped for that line.
-                        For Each r As String In s.Trim.Split(vbTab)
+                        For Each r As String In s.Trim(ControlChars.Cr, ControlChars.Lf).Split(vbTab)
                             If maxusableCol < Me.DataGridViewPDMCP.Columns.Count Then
                                 DataGridViewPDMCP.Rows(maxusableRow).Cells(maxusableCol).Value = r
                             Else
@@ -285,7 +285,7 @@ Partial Public Class FormOperation
                 For Each s As String In clipLines
                     If Not s.Trim.ToString = "" Then
                         maxusableCol = curCellRow
-                        For Each r As String In s.Trim.Split(vbTab)
+                        For Each r As String In s.Trim(ControlChars.Cr, ControlChars.Lf).Split(vbTab)
                             If maxusableCol < Me.DataGridViewJDMCP.Columns.Count Then
                                 DataGridViewJDMCP.Rows(maxusableRow).Cells(maxusableCol).Value = r
                             Else

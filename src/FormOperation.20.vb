@@ -300,10 +300,9 @@ Partial Public Class FormOperation
                     For Each row In textArr
                         If row.Trim().ToString() <> "" Then
                             cc = c
-                            ' Trim also strips tabs at either end, so empty cells at the start or
-                            ' end of a copied row are not pasted and the remaining values start at
-                            ' the current column.
-                            Dim rowText As String() = row.Trim().Split(ControlChars.Tab)
+                            ' Tabs at either end are kept, so empty cells at the start or end of a
+                            ' copied row are pasted as empty cells in their own columns.
+                            Dim rowText As String() = row.Trim(ControlChars.Cr, ControlChars.Lf).Split(ControlChars.Tab)
                             For Each data As String In rowText
                                 ' Values past the last grid column are dropped.
                                 If cc >= DataGridViewMDM.Columns.Count Then Exit For
@@ -390,7 +389,7 @@ Partial Public Class FormOperation
                 ' 2, with no digit grouping; e.g. "1234.5" becomes "1234.50". The original text is
                 ' kept to detect a change.
                 msg = row.Item(4)
-                If row.Item(3) = "JPY" Then
+                If row.Item(3).ToString = "JPY" Then
                     row.Item(4) = FormatNumber(row.Item(4), 0, TriState.False, TriState.UseDefault, TriState.False)
                 Else
                     row.Item(4) = FormatNumber(row.Item(4), 2, TriState.False, TriState.UseDefault, TriState.False)
