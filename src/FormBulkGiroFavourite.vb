@@ -30,9 +30,6 @@ Public Class FormBulkGiroFavourite
                 columnIndex = 0
             End If
 
-            ButtonPDMFpgf.Enabled = False
-            ButtonPDMFpgf.BackColor = Color.Gray
-
             Try
 
                 Dim DelimChar As Char = ControlChars.Tab

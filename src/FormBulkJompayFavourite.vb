@@ -34,10 +34,6 @@ Public Class FormBulkJompayFavourite
                 intX = 0
             End If
 
-            ' The preview stays disabled unless at least one non-blank line is pasted, so an empty
-            ' clipboard leaves it off.
-            ButtonJDMFpreview.Enabled = False
-            ButtonJDMFpreview.BackColor = Color.Gray
             Try
                 Dim boolDecimal As Boolean = False
                 ' Splitting on CR alone leaves the LF at the start of each following line, and the

@@ -267,11 +267,6 @@ Partial Public Class FormOperation
             If r < 0 Then r = 0
             If c < 0 Then c = 0
 
-            ' The preview stays disabled unless a payment type is selected and at least one
-            ' non-blank line is pasted.
-            ButtonMDMpreview.Enabled = False
-            ButtonMDMpreview.BackColor = Color.Gray
-
 
             If ComboBoxMGEBPaymentType.SelectedIndex >= 0 Then
 
