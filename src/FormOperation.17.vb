@@ -366,7 +366,7 @@ Partial Public Class FormOperation
 
 #Region "JDM-importfile"
     Private Sub ButtonJDMcopy_Click(sender As Object, e As EventArgs) Handles ButtonJDMcopy.Click
-        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly.CodeBase.Replace("mgct.EXE", "data")
+        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly.Location.Replace("mgct.EXE", "data")
         If OpenFileDialogPFV.ShowDialog = DialogResult.OK Then
             enc_special = current_special
             Dim content = fr.ReadFile(OpenFileDialogPFV.FileName)
@@ -435,7 +435,7 @@ Partial Public Class FormOperation
     Private Sub ButtonJFVBrowse_Click(sender As Object, e As EventArgs) Handles ButtonJFVBrowse.Click
         Dim generated_html = "<html><head><style>*{font-size:16px;font-family:Microsoft Sans Serif,Sans Serif,Arial}</style></head><body>"
         Dim transactions = 0
-        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly.CodeBase.Replace("mgct.EXE", "data")
+        OpenFileDialogPFV.InitialDirectory = System.Reflection.Assembly.GetExecutingAssembly.Location.Replace("mgct.EXE", "data")
 
         If OpenFileDialogPFV.ShowDialog = DialogResult.OK Then
             enc_special = current_special
