@@ -497,10 +497,12 @@ Partial Public Class FormOperation
                 sReader = New StringReader(tempstring)
             End If
 
-            writer = PdfWriter.GetInstance(document, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            document.Open()
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
-            document.Close()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                writer = PdfWriter.GetInstance(document, fs)
+                document.Open()
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
+                document.Close()
+            End Using
             log = "OP-0006 : Pdf has been successfully saved a " & SaveFileDialogPdf.FileName
             MsgBox(log)
             logUAL()
@@ -524,10 +526,12 @@ Partial Public Class FormOperation
                 sReader = New StringReader(tempstring)
             End If
 
-            writer = PdfWriter.GetInstance(document, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            document.Open()
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
-            document.Close()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                writer = PdfWriter.GetInstance(document, fs)
+                document.Open()
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, document, sReader)
+                document.Close()
+            End Using
             log = "OP-0006 : Pdf has been successfully saved a " & SaveFileDialogPdf.FileName
             MsgBox(log)
             logUAL()

@@ -244,12 +244,14 @@ Partial Public Class FormOperation
             End If
 
 
-            Dim writer As PdfWriter = PdfWriter.GetInstance(doc, New FileStream(SaveFileDialogPdf.FileName, FileMode.Create))
-            doc.Open()
+            Using fs As New FileStream(SaveFileDialogPdf.FileName, FileMode.Create)
+                Dim writer As PdfWriter = PdfWriter.GetInstance(doc, fs)
+                doc.Open()
 
-            XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
+                XMLWorkerHelper.GetInstance().ParseXHtml(writer, doc, strReader)
 
-            doc.Close()
+                doc.Close()
+            End Using
 
             log = "OP-0004 : " & "PDF has been successfully saved as " & SaveFileDialogPdf.FileName
             MsgBox(log)
