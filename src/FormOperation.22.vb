@@ -293,6 +293,7 @@ Partial Public Class FormOperation
             Exit Sub
         End If
         If (MsgBox("Are you sure to remove selected record(s)?", MsgBoxStyle.YesNo, "Remove Favourite") = MsgBoxResult.No) Then
+            enc_special = ""
             Exit Sub
         End If
 
