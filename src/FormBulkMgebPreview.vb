@@ -276,8 +276,10 @@ Public Class FormBulkMgebPreview
                     maxTT.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                ' The in-grid duplicate key is fields 1, 4, 5 and 32 joined with no separator.
-                id = maxTT.dic(1).value + maxTT.dic(4).value + maxTT.dic(5).value + maxTT.dic(32).value
+                ' The in-grid duplicate key is the stored id: fields 1, 4, 35 and 32 joined with no
+                ' separator. Each type picks its own third field: 34 for InHouse, 41 for Rentas, 35
+                ' for Giro.
+                id = maxTT.dic(1).value + maxTT.dic(4).value + maxTT.dic(35).value + maxTT.dic(32).value
             ElseIf fileprefix = "Rentas" Then
                 For j As Integer = 1 To maxrentas.maxfieldcount
 
@@ -289,7 +291,7 @@ Public Class FormBulkMgebPreview
                     maxrentas.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxrentas.dic(1).value + maxrentas.dic(4).value + maxrentas.dic(5).value + maxrentas.dic(32).value
+                id = maxrentas.dic(1).value + maxrentas.dic(4).value + maxrentas.dic(41).value + maxrentas.dic(32).value
             ElseIf fileprefix = "InHouse" Then
                 For j As Integer = 1 To maxinhouse.maxfieldcount
 
@@ -301,7 +303,7 @@ Public Class FormBulkMgebPreview
                     maxinhouse.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxinhouse.dic(1).value + maxinhouse.dic(4).value + maxinhouse.dic(5).value + maxinhouse.dic(32).value
+                id = maxinhouse.dic(1).value + maxinhouse.dic(4).value + maxinhouse.dic(34).value + maxinhouse.dic(32).value
             ElseIf fileprefix = "Giro" Then
                 For j As Integer = 1 To maxgiro.maxfieldcount
 
@@ -313,7 +315,7 @@ Public Class FormBulkMgebPreview
                     maxgiro.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                id = maxgiro.dic(1).value + maxgiro.dic(4).value + maxgiro.dic(5).value + maxgiro.dic(32).value
+                id = maxgiro.dic(1).value + maxgiro.dic(4).value + maxgiro.dic(35).value + maxgiro.dic(32).value
             End If
 
             Try
@@ -462,8 +464,6 @@ Public Class FormBulkMgebPreview
                     maxTT.dic(j).screencolumn = screencolumn
                     screencolumn = screencolumn + 1
                 Next
-                ' The stored id uses field 35 here in place of field 5. Each type picks its own
-                ' third field: 34 for InHouse, 41 for Rentas, 35 for Giro.
                 id = maxTT.dic(1).value + maxTT.dic(4).value + maxTT.dic(35).value + maxTT.dic(32).value
                 recordfield.Add("id", id)
                 ' Every field is stored under its number as text, including systemauto fields,

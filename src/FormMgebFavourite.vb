@@ -94,9 +94,10 @@ Public Class FormMgebFavourite
                 c = c + 1
             Next
 
-            ' The id joins fields 1, 4, 5 and 32 with no separator and is the key checked for
-            ' duplicates.
-            id = TT.dic.Item(1).value & TT.dic.Item(4).value & TT.dic.Item(5).value & TT.dic.Item(32).value
+            ' The id joins fields 1, 4, 35 and 32 with no separator, as the stored id does, and is
+            ' the key checked for duplicates. Each type picks its own third field: 41 for Rentas,
+            ' 34 for InHouse, 35 for Giro.
+            id = TT.dic.Item(1).value & TT.dic.Item(4).value & TT.dic.Item(35).value & TT.dic.Item(32).value
 
             d.Add("id", id)
 
@@ -119,7 +120,7 @@ Public Class FormMgebFavourite
                 c = c + 1
             Next
 
-            id = Rentas.dic.Item(1).value & Rentas.dic.Item(4).value & Rentas.dic.Item(5).value & Rentas.dic.Item(32).value
+            id = Rentas.dic.Item(1).value & Rentas.dic.Item(4).value & Rentas.dic.Item(41).value & Rentas.dic.Item(32).value
 
             d.Add("id", id)
 
@@ -140,7 +141,7 @@ Public Class FormMgebFavourite
                 c = c + 1
             Next
 
-            id = InHouse.dic.Item(1).value & InHouse.dic.Item(4).value & InHouse.dic.Item(5).value & InHouse.dic.Item(32).value
+            id = InHouse.dic.Item(1).value & InHouse.dic.Item(4).value & InHouse.dic.Item(34).value & InHouse.dic.Item(32).value
 
             d.Add("id", id)
 
@@ -161,7 +162,7 @@ Public Class FormMgebFavourite
                 c = c + 1
             Next
 
-            id = Giro.dic.Item(1).value & Giro.dic.Item(4).value & Giro.dic.Item(5).value & Giro.dic.Item(32).value
+            id = Giro.dic.Item(1).value & Giro.dic.Item(4).value & Giro.dic.Item(35).value & Giro.dic.Item(32).value
 
             d.Add("id", id)
 
@@ -197,6 +198,7 @@ Public Class FormMgebFavourite
                 log = "MF-0027 : Duplicate Favourite Account."
                 MsgBox(log)
                 logUAL()
+                enc_special = ""
                 Exit Sub
             Else
                 ' seek record with old id, if record found then replace, and update new id
