@@ -223,17 +223,20 @@ Public Class FormBulkJompayFPreview
             End If
 
             'findout duplicate records
+            If row.Cells("jarnCP").Value Is Nothing = True Then
+                row.Cells("jarnCP").Value = ""
+            End If
             Try
-                ' In-grid duplicates are keyed on biller code, biller name and Ref-1. The first
-                ' occurrence is kept and each later one is painted yellow. A Nothing cell throws
-                ' on ToString, and that row is left out of this check.
-                If s.Contains(row.Cells("jbcCP").Value.ToString.Trim & row.Cells("jbnCP").Value.ToString.Trim & row.Cells("jrrnCP").Value.ToString.Trim) Then
+                ' In-grid duplicates are keyed on biller code, Ref-2 and Ref-1, as the stored id is.
+                ' The first occurrence is kept and each later one is painted yellow. A Nothing cell
+                ' throws on ToString, and that row is left out of this check.
+                If s.Contains(row.Cells("jbcCP").Value.ToString.Trim & row.Cells("jarnCP").Value.ToString.Trim & row.Cells("jrrnCP").Value.ToString.Trim) Then
                     getFav = True
                     For Each cell In row.Cells
                         cell.Style.BackColor = Color.Yellow
                     Next
                 Else
-                    s.Add(row.Cells("jbcCP").Value.ToString.Trim & row.Cells("jbnCP").Value.ToString.Trim & row.Cells("jrrnCP").Value.ToString.Trim)
+                    s.Add(row.Cells("jbcCP").Value.ToString.Trim & row.Cells("jarnCP").Value.ToString.Trim & row.Cells("jrrnCP").Value.ToString.Trim)
                 End If
             Catch ex As Exception
             End Try
