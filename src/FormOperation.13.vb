@@ -164,7 +164,7 @@ Partial Public Class FormOperation
         FOsave_jompay()
         ' Every click on option 1 appends six more dots to the label, and option 2 removes all of
         ' them in one go.
-        RadioButtonFO_jompay2.Text = RadioButtonFO_jompay2.Text & "......"
+        RadioButtonFO_jompay2.Text = RadioButtonFO_jompay2.Text.Replace("......", "") & "......"
         Button_jompay.Enabled = False
     End Sub
 
@@ -181,7 +181,7 @@ Partial Public Class FormOperation
         ' Mirrors the jompay option handlers, using the mgeb fields and controls.
         folderoptionmgeb_1 = "1"
         FOsave_mgeb()
-        RadioButtonFO_mgeb2.Text = RadioButtonFO_mgeb2.Text & "......"
+        RadioButtonFO_mgeb2.Text = RadioButtonFO_mgeb2.Text.Replace("......", "") & "......"
         Button_mgeb.Enabled = False
     End Sub
 
