@@ -269,13 +269,14 @@ Partial Public Class FormOperation
 
         fw.WriteFile(_rr.ToArray, root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat")
 
-        ' File.Move throws if the destination exists, so the old file is deleted first. The new
-        ' content is already complete in the temp file by this point.
+        ' File.Move throws if the destination exists, so an existing file is replaced instead and
+        ' keeps its old content if the replace fails. The new content is already complete in the
+        ' temp file by this point.
         If File.Exists(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & _filenamei) Then
-            File.Delete(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & _filenamei)
+            File.Replace(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat", root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & _filenamei, Nothing)
+        Else
+            File.Move(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat", root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & _filenamei)
         End If
-
-        File.Move(root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & DateTimePickerPDMvaluedate.Text & "_temp-" & current_username & ".dat", root & "data\" & DateTimePickerPDMvaluedate.Text.Substring(0, 4) & "\" & current_special & _filenamei)
 
         enc_special = ""
     End Sub
