@@ -174,7 +174,9 @@ Public Class FormGiroPreview
             PDperson.bn = row.Cells("cpbn").Value
             ' Two decimals and no digit grouping, so 1234.5 becomes "1234.50". The T line
             ' right-aligns this in 11 characters.
-            PDperson.amount = FormatNumber(row.Cells("cpamount").Value, 2, , , TriState.False)
+            If IsNumeric(row.Cells("cpamount").Value) Then
+                PDperson.amount = FormatNumber(row.Cells("cpamount").Value, 2, , , TriState.False)
+            End If
             PDperson.rbi = rbi_code
             PDperson.pd = row.Cells("cppd").Value
             PDperson.rr = row.Cells("cprr").Value
