@@ -194,6 +194,16 @@ Public Class JompayTests
                  Dim dir = StartJompay()
                  Press(Main().LabelJDMCP)
                  Main().TextBoxJDMCPrrp.Text = "BILLS"
+                 ' An amount that is no number is named by the generation, which writes nothing.
+                 Paste(Main().DataGridViewJDMCP, 0, "4002" & vbTab & "POWER" & vbTab & "ten" & vbTab & "ACC123")
+                 Dialogs.Enqueue(Sub(f)
+                                     Dim preview = CType(f, FormJompayPreview)
+                                     Raise(preview, "OnActivated", EventArgs.Empty)
+                                     preview.ButtonJDMCPgenerateNE.PerformClick()
+                                     Assert.Contains("OP-0023 : Invalid Amount.", Messages.Last())
+                                     preview.ButtonJDMCPCancel.PerformClick()
+                                 End Sub)
+                 Main().ButtonJDMCPpreview.PerformClick()
                  Paste(Main().DataGridViewJDMCP, 0, "4002" & vbTab & "POWER" & vbTab & "55.10" & vbTab & "ACC123", "4002" & vbTab & "POWER" & vbTab & "9.90" & vbTab & "ACC456" & vbTab & "FLAT 2")
                  Assert.Equal("65.00", Main().TextBoxJDMCPtotal.Text)
                  Dialogs.Enqueue(Sub(f)
