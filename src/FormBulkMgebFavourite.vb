@@ -6,7 +6,7 @@ Public Class FormBulkMgebFavourite
     Dim MDMdt As DataTable = New DataTable
     Dim fileprefix As String
 
-    Private Sub ComboBoxMGEBFPaymentType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMGEBPaymentType.SelectedIndexChanged
+    Private Sub ComboBoxMGEBPaymentType_SelectedIndexChanged(sender As Object, e As EventArgs) Handles ComboBoxMGEBPaymentType.SelectedIndexChanged
         If ComboBoxMGEBPaymentType.SelectedIndex < 0 Then Exit Sub
         ' The table is rebuilt on each selection. System-filled fields get no column, and required
         ' fields are marked with " *". Index order follows the combo items: 0 TT, 1 InHouse, 2

@@ -26,7 +26,7 @@ Public Class FormBulkMgebPreview
     ''' Activated fires every time the form regains focus, including after a message box closes, so
     ''' validation and the red cell marks are recomputed each time.
     ''' </summary>
-    Private Sub FormBulkGiroFPreview_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FormBulkMgebPreview_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Call ValidateValues()
 
         For Each column As DataGridViewColumn In DataGridViewMDM.Columns

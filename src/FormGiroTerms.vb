@@ -39,7 +39,7 @@ Public Class FormGiroTerms
     ''' Activated fires on every refocus, so the page is reread each time; a read failure leaves the
     ''' browser unchanged and Agree disabled.
     ''' </summary>
-    Private Sub FormJomTerms_Activated(sender As Object, e As EventArgs) Handles Me.Activated
+    Private Sub FormGiroTerms_Activated(sender As Object, e As EventArgs) Handles Me.Activated
         Try
             Dim lines() As String = fr.ReadFile(root & "GIROtc.html")
             WebBrowser1.DocumentText = lines(0)

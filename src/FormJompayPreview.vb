@@ -328,11 +328,11 @@ Public Class FormJompayPreview
         End If
     End Sub
 
-    Private Sub ButtonPDMCPgenerate_Click(sender As Object, e As EventArgs) Handles ButtonJDMCPgenerate.Click
+    Private Sub ButtonJDMCPgenerate_Click(sender As Object, e As EventArgs) Handles ButtonJDMCPgenerate.Click
         JDMgenerate(True)
     End Sub
 
-    Private Sub ButtonPDMCPgenerateNE_Click(sender As Object, e As EventArgs) Handles ButtonJDMCPgenerateNE.Click
+    Private Sub ButtonJDMCPgenerateNE_Click(sender As Object, e As EventArgs) Handles ButtonJDMCPgenerateNE.Click
         JDMgenerate(False)
     End Sub
     ''' <summary>
