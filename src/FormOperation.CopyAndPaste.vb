@@ -107,36 +107,35 @@ Partial Public Class FormOperation
     End Sub
 
     Private Sub DataGridViewPDMCP_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewPDMCP.KeyDown
-        ' curCellCol holds the row index (Y) and curCellRow the column index (X). Both are -1 when
-        ' there is no current cell.
-        Dim curCellCol As Integer = DataGridViewPDMCP.CurrentCellAddress.Y
-        Dim curCellRow As Integer = DataGridViewPDMCP.CurrentCellAddress.X
-        If curCellCol < 0 Or curCellRow < 0 Then
+        ' Both are -1 when there is no current cell.
+        Dim curCellRow As Integer = DataGridViewPDMCP.CurrentCellAddress.Y
+        Dim curCellCol As Integer = DataGridViewPDMCP.CurrentCellAddress.X
+        If curCellRow < 0 Or curCellCol < 0 Then
             Return
         End If
-        Dim cCell As DataGridViewCell = DataGridViewPDMCP.Rows(curCellCol).Cells(curCellRow)
+        Dim cCell As DataGridViewCell = DataGridViewPDMCP.Rows(curCellRow).Cells(curCellCol)
         ' While a cell is being edited, its keys belong to the editing control, so Delete and
         ' paste are not handled here.
         If cCell.IsInEditMode Then
             Exit Sub
         End If
         If e.KeyCode = Keys.Delete Then
-            DataGridViewPDMCP.Rows(curCellCol).Cells(curCellRow).Value = ""
+            DataGridViewPDMCP.Rows(curCellRow).Cells(curCellCol).Value = ""
             PDMCP_total()
         ElseIf e.Control AndAlso e.KeyCode = Keys.V Then
-            If curCellCol < 0 Then
-                curCellCol = 0
-            End If
             If curCellRow < 0 Then
                 curCellRow = 0
+            End If
+            If curCellCol < 0 Then
+                curCellCol = 0
             End If
             Try
                 Dim directreturn As Boolean = False
                 ' Lines are trimmed below, so blank or whitespace-only lines take no grid row and
                 ' write no cells.
                 Dim clipLines As String() = Clipboard.GetText.Split(vbCrLf)
-                Dim maxusableRow As Integer = curCellCol
-                Dim maxusableCol As Integer = curCellRow
+                Dim maxusableRow As Integer = curCellRow
+                Dim maxusableCol As Integer = curCellCol
                 ' The first pass only grows the grid, so the second pass can write by index. For
                 ' example, with the cursor on row 3 of a 4-row grid and two non-blank lines, a row
                 ' is added for each line and the grid ends with 6 rows.
@@ -148,10 +147,10 @@ Partial Public Class FormOperation
                         End If
                     End If
                 Next
-                maxusableRow = curCellCol
+                maxusableRow = curCellRow
                 For Each s As String In clipLines
                     If Not s.Trim.ToString = "" Then
-                        maxusableCol = curCellRow
+                        maxusableCol = curCellCol
                         ' Tab-separated values fill cells to the right of the current cell. Values
                         ' past the last column are dropped for that line.
                         For Each r As String In s.Trim(ControlChars.Cr, ControlChars.Lf).Split(vbTab)
@@ -247,32 +246,32 @@ Partial Public Class FormOperation
     End Sub
 
     Private Sub DataGridViewJDMCP_KeyDown(sender As Object, e As KeyEventArgs) Handles DataGridViewJDMCP.KeyDown
-        Dim curCellCol As Integer = DataGridViewJDMCP.CurrentCellAddress.Y
-        Dim curCellRow As Integer = DataGridViewJDMCP.CurrentCellAddress.X
-        If curCellCol < 0 Or curCellRow < 0 Then
+        Dim curCellRow As Integer = DataGridViewJDMCP.CurrentCellAddress.Y
+        Dim curCellCol As Integer = DataGridViewJDMCP.CurrentCellAddress.X
+        If curCellRow < 0 Or curCellCol < 0 Then
             Return
         End If
-        Dim cCell As DataGridViewCell = DataGridViewJDMCP.Rows(curCellCol).Cells(curCellRow)
+        Dim cCell As DataGridViewCell = DataGridViewJDMCP.Rows(curCellRow).Cells(curCellCol)
         If cCell.IsInEditMode Then
             Exit Sub
         End If
         If e.KeyCode = Keys.Delete Then
-            DataGridViewJDMCP.Rows(curCellCol).Cells(curCellRow).Value = ""
+            DataGridViewJDMCP.Rows(curCellRow).Cells(curCellCol).Value = ""
             JDMCP_total()
         ElseIf e.Control AndAlso e.KeyCode = Keys.V Then
-            If curCellCol < 0 Then
-                curCellCol = 0
-            End If
             If curCellRow < 0 Then
                 curCellRow = 0
+            End If
+            If curCellCol < 0 Then
+                curCellCol = 0
             End If
             Try
                 Dim directreturn As Boolean = False
                 ' This paste works the same as the PDM CP grid above: grow rows first, then fill
                 ' tab-separated cells from the current cell, then reformat column 2.
                 Dim clipLines As String() = Clipboard.GetText.Split(vbCrLf)
-                Dim maxusableRow As Integer = curCellCol
-                Dim maxusableCol As Integer = curCellRow
+                Dim maxusableRow As Integer = curCellRow
+                Dim maxusableCol As Integer = curCellCol
                 For Each s As String In clipLines
                     If Not s.Trim.ToString = "" Then
                         maxusableRow += 1
@@ -281,10 +280,10 @@ Partial Public Class FormOperation
                         End If
                     End If
                 Next
-                maxusableRow = curCellCol
+                maxusableRow = curCellRow
                 For Each s As String In clipLines
                     If Not s.Trim.ToString = "" Then
-                        maxusableCol = curCellRow
+                        maxusableCol = curCellCol
                         For Each r As String In s.Trim(ControlChars.Cr, ControlChars.Lf).Split(vbTab)
                             If maxusableCol < Me.DataGridViewJDMCP.Columns.Count Then
                                 DataGridViewJDMCP.Rows(maxusableRow).Cells(maxusableCol).Value = r
