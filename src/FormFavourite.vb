@@ -392,10 +392,7 @@ Public Class FormFavourite
         ' The cast is valid because this handler is attached only to TextBox controls.
         Dim myTextBox As TextBox = CType(sender, TextBox)
         If hasWildCharacters(myTextBox.Text, False) Then
-            Dim caretPos As Integer = myTextBox.SelectionStart
-            Dim oldLength As Integer = myTextBox.Text.Length
-            myTextBox.Text = replaceWildCharacters(myTextBox.Text)
-            myTextBox.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - myTextBox.Text.Length), myTextBox.Text.Length))
+            replaceWildCharacters(myTextBox)
         End If
     End Sub
 End Class

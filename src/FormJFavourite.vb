@@ -278,10 +278,7 @@ Public Class FormJFavourite
         Dim fieldValue = txt.Text
         Dim wildChar As Boolean = False
         If (hasWildCharacters(fieldValue, wildChar)) Then
-            Dim caretPos As Integer = txt.SelectionStart
-            Dim oldLength As Integer = txt.Text.Length
-            txt.Text = replaceWildCharacters(txt.Text)
-            txt.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - txt.Text.Length), txt.Text.Length))
+            replaceWildCharacters(txt)
         End If
     End Sub
 

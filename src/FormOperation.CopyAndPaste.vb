@@ -42,10 +42,7 @@ Partial Public Class FormOperation
         Dim checksystemx As Boolean = False
         Dim IsParamWildChar As Boolean = hasWildCharacters(checkstringx, checksystemx)
         If IsParamWildChar Then
-            Dim caretPos As Integer = senderTextBox.SelectionStart
-            Dim oldLength As Integer = senderTextBox.Text.Length
-            senderTextBox.Text = replaceWildCharacters(senderTextBox.Text)
-            senderTextBox.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - senderTextBox.Text.Length), senderTextBox.Text.Length))
+            replaceWildCharacters(senderTextBox)
         End If
     End Sub
 

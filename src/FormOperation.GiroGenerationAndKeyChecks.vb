@@ -549,10 +549,7 @@ Partial Public Class FormOperation
         Try
             Dim a As TextBox = DirectCast(sender, TextBox)
             If hasWildCharacters(a.Text, False) Then
-                Dim caretPos As Integer = a.SelectionStart
-                Dim oldLength As Integer = a.Text.Length
-                a.Text = replaceWildCharacters(a.Text)
-                a.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - a.Text.Length), a.Text.Length))
+                replaceWildCharacters(a)
             End If
         Catch ex As Exception
         End Try

@@ -555,6 +555,16 @@ Module Module1
         lcInput = System.Text.RegularExpressions.Regex.Replace(lcInput, lcPattern, lcReplace)
         Return lcInput
     End Function
+    ''' <summary>
+    ''' Cleans the box's text with replaceWildCharacters and keeps the caret where it was, moved
+    ''' back by the characters removed, so further typing goes in at the same place.
+    ''' </summary>
+    Sub replaceWildCharacters(ByVal box As TextBox)
+        Dim caretPos As Integer = box.SelectionStart
+        Dim oldLength As Integer = box.Text.Length
+        box.Text = replaceWildCharacters(box.Text)
+        box.SelectionStart = Math.Max(0, Math.Min(caretPos - (oldLength - box.Text.Length), box.Text.Length))
+    End Sub
 #End Region
 
 End Module
