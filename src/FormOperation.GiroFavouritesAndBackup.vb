@@ -462,6 +462,7 @@ Partial Public Class FormOperation
         Using zip As ZipFile = New ZipFile()
             ' Same password the restore uses for archives not named as upgrades.
             zip.Password = current_debitaccount
+            zip.Encryption = EncryptionAlgorithm.WinZipAes256
             zip.AddDirectory(root)
             zip.Save(SaveFileDialogBR.FileName)
             MsgBox(log)

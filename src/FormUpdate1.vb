@@ -52,6 +52,7 @@ Public Class FormUpdate1
         Try
             Using zip As New ZipFile()
                 zip.Password = zippassword
+                zip.Encryption = EncryptionAlgorithm.WinZipAes256
                 zip.AddDirectory(root)
                 zip.Save(appbackupfolder & "backup_ralmelix_UPGRADE_" & Date.Now.ToString("yyyyMMddHHmmss") & ".bk")
             End Using

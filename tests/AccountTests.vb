@@ -110,6 +110,9 @@ Public Class AccountTests
                  Assert.Equal("old library", File.ReadAllText(dir & "lib.dll.old"))
                  Assert.Equal("hello", File.ReadAllText(dir & "docs/readme.txt"))
                  Dim backup = Directory.GetFiles(dir & "temp", "*backup_ralmelix_UPGRADE*").Single()
+                 Using zip = ZipFile.Read(backup)
+                     Assert.All(zip.Entries.Where(Function(entry) Not entry.IsDirectory), Sub(entry) Assert.Equal(EncryptionAlgorithm.WinZipAes256, entry.Encryption))
+                 End Using
 
                  File.Delete(dir & "system/fixed.crt")
                  Login("ann", "ann12345")

@@ -18,7 +18,14 @@ Public Class MoreJobsTests
                      Dim content As New MemoryStream
                      zip.Entries.First(Function(entry) entry.FileName.EndsWith("system/users.crt")).ExtractWithPassword(content, "1234567890")
                      Assert.Equal(File.ReadAllBytes(dir & "system/users.crt"), content.ToArray())
+                     Assert.All(zip.Entries.Where(Function(entry) Not entry.IsDirectory), Sub(entry) Assert.Equal(EncryptionAlgorithm.WinZipAes256, entry.Encryption))
                  End Using
+                 Dim users = File.ReadAllBytes(dir & "system/users.crt")
+                 File.Delete(dir & "system/users.crt")
+                 Files.Enqueue(dir & "temp/all.bk")
+                 Main().ButtonBRrestore.PerformClick()
+                 Assert.Equal("OP-0100 : Restored successfully.", Messages.Last())
+                 Assert.Equal(users, File.ReadAllBytes(dir & "system/users.crt"))
                  Main().ButtonBRfilter.PerformClick()
                  Assert.Contains("OP-0100 : Backup successfully saved.", PageText(Main().WebBrowserBR))
              End Sub)
