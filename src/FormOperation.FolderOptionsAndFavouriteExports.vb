@@ -406,9 +406,9 @@ Partial Public Class FormOperation
             c += 1
             bd = p.Substring(0, 8)
             If bd.Contains("_") Then
-                ' Names with "_" among the first eight characters are cut to six characters before
-                ' the date is read.
-                bd = p.Substring(0, 6)
+                ' Names with "_" among the first eight characters begin with a yyMMdd date, which is
+                ' widened to yyyyMMdd before the date is read.
+                bd = "20" & p.Substring(0, 6)
             End If
             bd = bd.Substring(6, 2) & "/" & bd.Substring(4, 2) & "/" & bd.Substring(0, 4)
             Dim tt() As String = Split(DicPayment(p), "|||||")
