@@ -13,14 +13,14 @@ Public Class MoreJobsTests
                  Files.Enqueue(dir & "temp/all.bk")
                  Main().ButtonBRbackup.PerformClick()
                  Assert.Equal("OP-0100 : Backup successfully saved.", Messages.Last())
+                 Dim users = File.ReadAllBytes(dir & "system/users.crt")
                  Using zip = ZipFile.Read(dir & "temp/all.bk")
                      Assert.Contains(zip.Entries, Function(entry) entry.FileName.EndsWith("system/users.crt"))
                      Dim content As New MemoryStream
                      zip.Entries.First(Function(entry) entry.FileName.EndsWith("system/users.crt")).ExtractWithPassword(content, "1234567890")
-                     Assert.Equal(File.ReadAllBytes(dir & "system/users.crt"), content.ToArray())
+                     Assert.Equal(users, content.ToArray())
                      Assert.All(zip.Entries.Where(Function(entry) Not entry.IsDirectory), Sub(entry) Assert.Equal(EncryptionAlgorithm.WinZipAes256, entry.Encryption))
                  End Using
-                 Dim users = File.ReadAllBytes(dir & "system/users.crt")
                  File.Delete(dir & "system/users.crt")
                  Files.Enqueue(dir & "temp/all.bk")
                  Main().ButtonBRrestore.PerformClick()
